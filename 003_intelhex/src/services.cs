@@ -17,7 +17,7 @@ namespace intelhex
             UInt32 tempValue = 0;
             List<string> dataList = new List<string>();
 
-            dataList = dmath.Services.DataSplitter(data, dmath.Services.DataFormat.HEX64);
+            dataList = dmath.Services.DataSplitter(data, dmath.Services.DataFormat.HEX);
             tempValue = 0;
 
             for (int i = 0; i <= dataList.Count - 1; i++) {

@@ -25,7 +25,7 @@ Public Class Bootloader
     Private Const BOOTLOADER_TIMEOUT As Integer = 2000
     Private Const BOOTLOADER_HEADER As String = "AA AA " 'Bootloader command header
     Private ReadTimeOut As Integer = BOOTLOADER_TIMEOUT
-    Private WithEvents Analyzer As New DataParser()
+    Public WithEvents Analyzer As New DataParser()
     Private WithEvents SerialPort As New System.IO.Ports.SerialPort()
     Private DataState As UInt16 = 0
     Private _PortName As String

@@ -7,7 +7,7 @@ Imports dmath.Conversions
 ''' </summary>
 Module BootloaderCommands
   Public WithEvents bootloader As New ltboot.Bootloader
-  Public WithEvents NewState As ltboot.DataParser = New ltboot.DataParser
+  Public WithEvents NewState As ltboot.DataParser = bootloader.Analyzer
   Public LTmessage As ltboot.Bootloader.LTbootInfo
   Private ListOfPorts As New List(Of String)
 #Region "Hardware Commands"

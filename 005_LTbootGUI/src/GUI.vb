@@ -30,6 +30,65 @@ Partial Public Class GUI
     Friend WithEvents ToolStrip_ImportHexFile As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStrip_Device_FW_Check As System.Windows.Forms.ToolStripButton
     Friend WithEvents MenuItem_DeiveFWCheck As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader11 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader12 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader13 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader14 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader15 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader16 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader17 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader18 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader19 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader20 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader21 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader22 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader23 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader24 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader25 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader26 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader27 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader28 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader29 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader30 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader31 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader32 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader33 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader34 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader35 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader36 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader37 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader38 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader39 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader40 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader41 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader42 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader43 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader44 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader45 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader46 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader47 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader48 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader49 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader50 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader51 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader52 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader53 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader54 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Parameter_Label_BootloaderMemorySize As System.Windows.Forms.Label
+    Friend WithEvents Parameter_Label_BootloaderStartAddress As System.Windows.Forms.Label
+    Friend WithEvents Parameter_Label_WordSize As System.Windows.Forms.Label
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents TextBox_Device_Address As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBox_Erase_EEPROM_before_Programming As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_Erase_Flash_before_Programming As System.Windows.Forms.CheckBox
 
     Public Sub New()
 
@@ -144,14 +203,14 @@ Partial Public Class GUI
     End Sub
 
     'Import Firmware to be used for the bootloader
-    Private Sub Button_Load_File_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_Load_File_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Load_File.Click
 
         SelectFile()
 
     End Sub
 
     'Event driven setup of Device when changed in list
-    Private Sub ComboBox_Device_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox_Device_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_Device.SelectedIndexChanged
 
         SetActiveDevice()
 
@@ -527,7 +586,7 @@ Partial Public Class GUI
 
     End Sub
 
-    Private Sub TextBox_Selected_File_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox_Selected_File_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox_Selected_File.KeyPress
 
         ' Typed keys are discarded, so the selected file path cannot be edited by hand.
         e.Handled = True
@@ -598,7 +657,7 @@ Partial Public Class GUI
 
     End Sub
 
-    Private Sub ListView_Configuration_Memory_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ListView_Configuration_Memory_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView_Configuration_Memory.MouseDoubleClick
 
         ' Same as program memory, but for the configuration view.
         Memory_Editor.MemoryFill("CONFIGURATION_MEMORY", ListView_Configuration_Memory.FocusedItem.Index)
@@ -607,7 +666,7 @@ Partial Public Class GUI
 
     End Sub
 
-    Private Sub ListView_ID_Memory_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ListView_ID_Memory_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView_ID_Memory.MouseDoubleClick
 
         ' Same as program memory, but for the ID view.
         Memory_Editor.MemoryFill("MEMORY_ID", ListView_ID_Memory.FocusedItem.Index)
@@ -650,7 +709,7 @@ Partial Public Class GUI
 
     End Sub
 
-    Private Sub TextBox_Device_Address_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox_Device_Address_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox_Device_Address.KeyPress
 
         Dim value_integer As Short
 
