@@ -369,7 +369,7 @@ Module BootloaderCommands
             ' the subitem index is one higher. Example: Ik=80, Ij=25 gives row 10, column 5,
             ' subitem 6. Ik\16 + Ij\16 equals (Ik+Ij)\16 only when Ik is a multiple of 16.
             Il = (Ik) \ 16 + (Ij) \ 16
-            Im = (Ij) - ((Ij) \ 16 * 16)
+            Im = (Ij) - ((Ij) \ 16) * 16
             BlockdataAscii = BlockdataAscii + GUI.ListView_Program_Memory.Items.Item(Il).SubItems.Item(Im + 1).Text
           Next
 
@@ -417,7 +417,7 @@ Module BootloaderCommands
             ' EEPROM rows are counted from the EEPROM start address, so the address is made
             ' relative before dividing by 16.
             Il = (Ik - ActualAddress.ToInt()) \ 16 + (Ij) \ 16
-            Im = (Ij) - ((Ij) \ 16 * 16)
+            Im = (Ij) - ((Ij) \ 16) * 16
             BlockdataAscii = BlockdataAscii + GUI.ListView_EEPROM_Memory.Items.Item(Il).SubItems.Item(Im + 1).Text
           Next
           If BlockdataAscii = EraseDataBlock Then
@@ -465,7 +465,7 @@ Module BootloaderCommands
           BlockdataAscii = ""
           For Ij = 0 To HexToUInt32(blocksize) - 1
             Il = (Ik - ActualAddress.ToInt()) \ 16 + (Ij) \ 16
-            Im = (Ij) - ((Ij) \ 16 * 16)
+            Im = (Ij) - ((Ij) \ 16) * 16
             BlockdataAscii = BlockdataAscii + GUI.ListView_ID_Memory.Items(Il).SubItems(Im + 1).Text
           Next
           If BlockdataAscii = EraseDataBlock Then
