@@ -3,6 +3,7 @@ Imports LTboot_GUI
 ''' <summary>
 ''' Jobs 14 to 22: the device jobs, run against the stand-in of stubs/ on its virtual port.
 ''' </summary>
+<Collection("GUI")>
 Public Class DeviceJobTests
     Private Const Port As String = "/dev/ttyUSB9"
 

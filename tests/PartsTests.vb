@@ -7,6 +7,7 @@ Imports ltboot
 ''' Jobs 23 to 26: the public calls of dmath, config.CyvoLia, intelhex and ltboot that the jobs
 ''' rest on.
 ''' </summary>
+<Collection("GUI")>
 Public Class PartsTests
 
     <Fact>

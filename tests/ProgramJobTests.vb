@@ -5,6 +5,7 @@ Imports LTboot_GUI.My
 ''' <summary>
 ''' Jobs 1 to 13: what the main window does without the device.
 ''' </summary>
+<Collection("GUI")>
 Public Class ProgramJobTests
 
     <Fact>

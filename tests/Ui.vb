@@ -6,11 +6,12 @@ Imports LTboot_GUI
 ''' <summary>
 ''' Runs the tests' GUI work on one thread with a message loop, as the program does, in a working
 ''' folder that holds copies of the shipped .inf files. Dialogs that a test does not answer itself
-''' (message boxes, file dialogs) are closed by a timer, and their titles kept in Dialogs.
+''' (message boxes, file dialogs, any other) are closed by a timer, and their titles kept in Dialogs.
 ''' </summary>
 Friend Module Ui
     Friend ReadOnly Dialogs As New List(Of String)
     Private ReadOnly Answers As New Dictionary(Of Type, Action(Of Form))
+    Private ReadOnly Answering As New HashSet(Of Form)
     Private Host As Form
 
     ''' <summary>
@@ -59,6 +60,14 @@ Friend Module Ui
     End Sub
 
     ''' <summary>
+    ''' Closes the main window while the working folder is still the tests' own, so that what
+    ''' closing saves is not written where the test runner works.
+    ''' </summary>
+    Friend Sub Finish()
+        If Host IsNot Nothing Then Host.Invoke(New MethodInvoker(AddressOf Main.Close))
+    End Sub
+
+    ''' <summary>
     ''' Answers the next dialog of type T that the program shows.
     ''' </summary>
     Friend Sub Answer(Of T As Form)(ByVal Action As Action(Of T))
@@ -102,17 +111,37 @@ Friend Module Ui
     Private Sub CloseDialogs(ByVal sender As Object, ByVal e As EventArgs)
         For Each Dialog As Form In Application.OpenForms.Cast(Of Form)().ToList()
             Dim Action As Action(Of Form) = Nothing
-            If Dialog Is Host Or Not Dialog.Visible Then Continue For
+            If Dialog Is Host Or Not Dialog.Visible Or Answering.Contains(Dialog) Then Continue For
             If Answers.TryGetValue(Dialog.GetType(), Action) Then
                 Answers.Remove(Dialog.GetType())
-                Dialog.BeginInvoke(New MethodInvoker(Sub() Action(Dialog)))
-            ElseIf Dialog.GetType().Assembly Is GetType(Form).Assembly Then
+                Answering.Add(Dialog)
+                Dialog.BeginInvoke(New MethodInvoker(Sub()
+                                                         Action(Dialog)
+                                                         Answering.Remove(Dialog)
+                                                     End Sub))
+            ElseIf Dialog.Modal Then
                 Dialogs.Add(Dialog.Text)
                 Dialog.Close()
             End If
         Next
     End Sub
 End Module
+
+<CollectionDefinition("GUI")>
+Public Class GuiCollection
+    Implements ICollectionFixture(Of GuiWindow)
+End Class
+
+''' <summary>
+''' Closes the main window once every test of the collection has run.
+''' </summary>
+Public Class GuiWindow
+    Implements IDisposable
+
+    Sub Dispose() Implements IDisposable.Dispose
+        Finish()
+    End Sub
+End Class
 
 ''' <summary>
 ''' The device stand-in of stubs/, started on its own virtual port and stopped on Dispose.
