@@ -67,7 +67,7 @@ Public Class DeviceJobTests
                                 Assert.Contains("Reset Vector Empty: PASSED", Terminal())
                                 Assert.Contains("Device Check: PASSED", Terminal())
 
-                                BootloaderCommands.bootloader.Command_WriteFlash("800", "1234")
+                                Assert.True(BootloaderCommands.bootloader.Command_WriteFlash("800", "1234"))
                                 Main.ListBox_Terminal.Items.Clear()
                                 Main.ToolStrip_DeviceCheck.PerformClick()
                                 Assert.Contains("Reset Vector Empty: FAILED", Terminal())
@@ -86,7 +86,7 @@ Public Class DeviceJobTests
         Using Device As New StandIn(Port)
             Connected(Port, Sub()
                                 BootloaderCommands.bootloader.Command_WriteFlash("810", "A1A2")
-                                BootloaderCommands.bootloader.Command_WriteEEPROM("F00005", "E5")
+                                Assert.True(BootloaderCommands.bootloader.Command_WriteEEPROM("5", "E5"))
                                 BootloaderCommands.bootloader.Command_WriteFlash("300002", "C2")
                                 BootloaderCommands.bootloader.Command_WriteFlash("200007", "D7")
                                 Main.ToolStrip_ReadDevice.PerformClick()
@@ -95,6 +95,13 @@ Public Class DeviceJobTests
                                 Assert.Equal("E5", GetDataFromEEPROMMemoryListView("F00005"))
                                 Assert.Equal("C2", GetDataFromConfigurationMemoryListView("300002"))
                                 Assert.Equal("D7", GetDataFromIDMemoryListView("200007"))
+
+                                ' Without an answer the device is not verified and nothing is read.
+                                Device.Dispose()
+                                Main.ListBox_Terminal.Items.Clear()
+                                Main.ToolStrip_ReadDevice.PerformClick()
+                                Assert.Contains("Device Check: FAILED", Terminal())
+                                Assert.DoesNotContain("Reading Program Memory.", Terminal())
                             End Sub)
         End Using
     End Sub
@@ -142,8 +149,9 @@ Public Class DeviceJobTests
         Using Device As New StandIn(Port)
             Connected(Port, Sub()
                                 BootloaderCommands.bootloader.Command_WriteFlash("800", "01")
-                                BootloaderCommands.bootloader.Command_WriteEEPROM("F00000", "02")
+                                BootloaderCommands.bootloader.Command_WriteEEPROM("0", "02")
                                 BootloaderCommands.bootloader.Command_WriteFlash("200000", "03")
+                                Assert.True(BootloaderCommands.bootloader.Command_DeleteFlash("1000"))
                                 Dialogs.Clear()
                                 Answer(Of EraseSelectionWindow)(Sub(Dialog)
                                                                     Dialog.CheckBox_EraseProgramMemory.Checked = True
@@ -158,6 +166,16 @@ Public Class DeviceJobTests
                                 Assert.Equal({"FF"}, BootloaderCommands.bootloader.Command_ReadFLASH("200000", "01"))
                                 ' The configuration choice only shows its warning, then its message.
                                 Assert.Equal(2, Dialogs.Count)
+
+                                ' Program memory that starts above 0 is erased up to its own end.
+                                BootloaderCommands.bootloader.Command_WriteFlash("2080", "04")
+                                Import_Device.active_device.ProgramMemoryStartAddress = "100"
+                                Try
+                                    Send_Command_EraseProgramMemory()
+                                Finally
+                                    Import_Device.active_device.ProgramMemoryStartAddress = "0"
+                                End Try
+                                Assert.Equal({"FF"}, BootloaderCommands.bootloader.Command_ReadFLASH("2080", "01"))
                             End Sub)
         End Using
     End Sub

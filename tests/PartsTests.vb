@@ -34,6 +34,8 @@ Public Class PartsTests
         Assert.Equal("F5", A.OnesComplement)
         Assert.Equal("FF", New HEX64("01").TwoComplement)
         Assert.Equal("00", New HEX64("00").TwoComplement)
+        Assert.Equal("0001", New HEX64("FFFF").TwoComplement)
+        Assert.Equal("0000000000000000", New HEX64("0000000000000000").TwoComplement)
         Assert.Equal("00001010", A.ToBinary)
         Assert.Equal("AB", New HEX64("4142").ToChar)
         Assert.Equal("0x0A", A.Formatted)
@@ -49,6 +51,7 @@ Public Class PartsTests
         Assert.Equal({"12", "345"}, DataSplitter("12 345", DataFormat.INT))
         Assert.Equal(2UI, DataLength("12 345", DataFormat.INT))
         Assert.Equal({"a", "b"}, DataSplitter("ab", DataFormat.ASCII))
+        Assert.Empty(DataSplitter("", DataFormat.ASCII))
         Assert.True(CheckFormat("a"c, DataFormat.HEX))
         Assert.False(CheckFormat("A"c, DataFormat.HEX))
         Assert.False(CheckFormat("a"c, DataFormat.INT))
@@ -99,7 +102,7 @@ Public Class PartsTests
     End Sub
 
     <Fact>
-    Public Sub IntelHexChecksumsAndImportFollowTheRecordTypes()
+    Public Sub IntelHexChecksumsImportAndExportFollowTheRecordTypes()
         Assert.Equal("1E", intelhex.Services.DataChecksum("0300300002337A"))
         Assert.Equal("00", intelhex.Services.DataChecksum("FF01"))
 
@@ -108,6 +111,15 @@ Public Class PartsTests
         Assert.Equal(4UI, Import.GetMemorySize())
         Assert.Equal("F00010", Import.GetData(0).address)
         Assert.Equal("44", Import.GetData(3).data)
+
+        ' Addresses of three and five digits are padded to the four-digit fields.
+        Dim Cells As New List(Of intelhex.Memory.cell)
+        For n As Integer = 0 To 31
+            Cells.Add(New intelhex.Memory.cell With {.address = Hex(If(n < 16, &H800 + n, &H10000 + n - 16)), .data = If(n < 16, Conversions.IntToHex(CULng(n)), "AA")})
+        Next
+        Dim Exported As String = Path.GetTempFileName()
+        Call New intelhex.Export().ExportData(Exported, Cells)
+        Assert.Equal({":10080000000102030405060708090A0B0C0D0E0F70", ":020000040001F9", ":10000000AAAAAAAAAAAAAAAAAAAAAAAAAAAAAAAA50", ":00000001FF"}, File.ReadAllLines(Exported))
     End Sub
 
     ''' <summary>
@@ -148,5 +160,32 @@ Public Class PartsTests
         Assert.Empty(Locked)
         Assert.True(Parser.ParseData(Reply("AA AA 02 10 01 01 00 00 14")))
         Assert.Equal({"10"}, Locked)
+    End Sub
+
+    <Fact>
+    Public Sub RepliesWithoutDataAndAfterAFrameCutShortAreRead()
+        Dim HostEnd As String = Path.Combine(Path.GetTempPath(), "ltboot-host"), DeviceEnd As String = Path.Combine(Path.GetTempPath(), "ltboot-device")
+        Array.ForEach({HostEnd, DeviceEnd}, AddressOf File.Delete)
+        Dim Socat As Process = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & HostEnd & " pty,raw,echo=0,link=" & DeviceEnd) With {.UseShellExecute = False})
+        Try
+            Do Until File.Exists(HostEnd) And File.Exists(DeviceEnd)
+                Threading.Thread.Sleep(50)
+            Loop
+            Dim Loader As New Bootloader(HostEnd, 115200, "")
+            Dim Device As New IO.Ports.SerialPort(DeviceEnd, 115200)
+            Device.Open()
+            Loader.SetReadTimeOut(500)
+            Device.Write({&HAA, &HAA, 2, &H12, 0, 0, 0, &H14}, 0, 8)
+            Assert.False(Loader.Analyzer.ParseData(Loader.ReadCommand()))
+
+            Device.Write({&HAA, &HAA, 2, &H10}, 0, 4)
+            Assert.Throws(Of TimeoutException)(Function() Loader.ReadCommand())
+            Device.Write({&HAA, &HAA, 2, &H10, 0, 1, &H5A, 0, &H6D}, 0, 9)
+            Assert.Equal({"5A"}, Loader.ReadCommand().GetDataList())
+            Device.Close()
+            Loader.PortClose()
+        Finally
+            Socat.Kill()
+        End Try
     End Sub
 End Class

@@ -78,6 +78,15 @@ Public Class ProgramJobTests
                 LoadFile(TempFile(":100800005555555555555555555555555555555599", ":00000001FF"))
                 Assert.Equal({"Error"}, Dialogs)
                 Assert.Equal("55", GetDataFromProgramMemoryListView("800"))
+
+                ' Through the file dialog: a file that cannot be read leaves nothing to write.
+                AcceptFileDialog(Main.OpenFileDialog1, TempFile(HexFile))
+                SelectFile()
+                Assert.True(Main.ToolStrip_WriteDevice.Enabled)
+                AcceptFileDialog(Main.OpenFileDialog1, TempFile(":10080000"))
+                SelectFile()
+                Assert.False(Main.ToolStrip_WriteDevice.Enabled Or Main.MenuItem_DeiveFWCheck.Enabled)
+                setFileName("")
             End Sub)
     End Sub
 
@@ -85,14 +94,20 @@ Public Class ProgramJobTests
     Public Sub ExportWritesTheFourViewsAsIntelHex()
         Run(Sub()
                 LoadFile(TempFile(HexFile))
-                Dim Exported As String = Path.GetTempFileName()
-                Main.SaveFileDialog1.FileName = Exported
-                ExportHEXFile()
-                Assert.Equal({":100800004142434445464748494A4B4C4D4E4F5060",
+                Dim Exported As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".hex")
+                Dim Lines As String() = {":100800004142434445464748494A4B4C4D4E4F5060",
                               ":0200000400F00A", ":1000000011223344FFFFFFFFFFFFFFFFFFFFFFFF52",
                               ":020000040030CA", ":100000000E1FFFFFFFFFFFFFFFFFFFFFFFFFFFFFD1",
                               ":020000040020DA", ":100000004C54424F4F543031FFFFFFFFFFFFFFFFC3",
-                              ":00000001FF"}, File.ReadAllLines(Exported))
+                              ":00000001FF"}
+                AcceptFileDialog(Main.SaveFileDialog1, Exported)
+                ExportHEXFile()
+                Assert.Equal(Lines, File.ReadAllLines(Exported))
+
+                ' A cancelled dialog writes nothing, not even to the file chosen before.
+                Main.ClearAllViewsToolStripMenuItem.PerformClick()
+                ExportHEXFile()
+                Assert.Equal(Lines, File.ReadAllLines(Exported))
             End Sub)
     End Sub
 
@@ -121,11 +136,20 @@ Public Class ProgramJobTests
     Public Sub ExportLogWritesTheTerminalLines()
         Run(Sub()
                 AppendInfoTerminal("A line for the log", 1)
-                Dim Log As String = Path.GetTempFileName()
-                Main.SaveFileDialog1.FileName = Log
+                Dim Log As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".log")
+                AcceptFileDialog(Main.SaveFileDialog1, Log)
                 Main.ExportLogFileToolStripMenuItem.PerformClick()
                 Assert.Contains(Main.ListBox_Terminal.Items(Main.ListBox_Terminal.Items.Count - 1).ToString(), File.ReadAllText(Log))
                 Assert.Contains("A line for the log", File.ReadAllText(Log))
+
+                ' A cancelled dialog leaves the file chosen before; an empty terminal exports too.
+                Main.ClearMessageListToolStripMenuItem.PerformClick()
+                Main.ExportLogFileToolStripMenuItem.PerformClick()
+                Assert.Contains("A line for the log", File.ReadAllText(Log))
+                Dim Empty As String = Log & ".log"
+                AcceptFileDialog(Main.SaveFileDialog1, Empty)
+                Main.ExportLogFileToolStripMenuItem.PerformClick()
+                Assert.Equal("", File.ReadAllText(Empty).Trim())
             End Sub)
     End Sub
 
@@ -162,7 +186,7 @@ Public Class ProgramJobTests
                 Dialogs.Clear()
                 Dim StillOpen As Boolean
                 Answer(Of Tool_GotToLine)(Sub(Dialog)
-                                              Dialog.TextBox_HEX_address.Text = "1FF1"
+                                              Dialog.TextBox_HEX_address.Text = "2000"
                                               Dialog.Button1.PerformClick()
                                               StillOpen = Dialog.Visible
                                               Dialog.Close()

@@ -75,6 +75,17 @@ Friend Module Ui
     End Sub
 
     ''' <summary>
+    ''' Answers the next file dialog that the program shows with Name, as a user types it.
+    ''' </summary>
+    Friend Sub AcceptFileDialog(ByVal Dialog As FileDialog, ByVal Name As String)
+        Answers(GetType(CommonDialog).GetNestedType("DialogForm", Reflection.BindingFlags.NonPublic)) =
+            Sub(Shown)
+                CType(GetType(FileDialog).GetField("fileNameComboBox", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Dialog), ComboBox).Text = Name
+                Shown.AcceptButton.PerformClick()
+            End Sub
+    End Sub
+
+    ''' <summary>
     ''' Lets the message loop run until Done holds or the seconds have passed.
     ''' </summary>
     Friend Sub WaitFor(ByVal Done As Func(Of Boolean), ByVal Seconds As Integer)

@@ -186,13 +186,15 @@ namespace dmath
 
                 Length = (ushort)Temp_Data.Length;
                 // Complement text longer than 16 digits overflows in HexToUInt64; "FF..FF" of 16
-                // digits plus 1 overflows the checked add.
-                Temp_Data = Conversions.IntToHex(System.Convert.ToUInt64(checked(Conversions.HexToUInt64(Temp_Data) + 1)), "");
+                // digits plus 1 wraps to 0, the two's complement of zero.
+                Temp_Data = Conversions.IntToHex(System.Convert.ToUInt64(unchecked(Conversions.HexToUInt64(Temp_Data) + 1)), "");
                 // A carry adds one digit, but IntToHex pads it to two, so dropping two characters
                 // restores the original width.
                 if ((Temp_Data.Length > Length)) {
                     Temp_Data = Microsoft.VisualBasic.Strings.Right(Temp_Data, (Temp_Data.Length - 2));
                 }
+                // Leading zero digits of the complement are lost in the number; put them back.
+                Temp_Data = Temp_Data.PadLeft(Length, '0');
 
                 return Temp_Data;
             }

@@ -97,11 +97,9 @@ namespace dmath {
             List<string> SplittedData = new List<string>();
 
             {
-                // For empty Data the bound is -1, and the checked cast to uint throws
-                // OverflowException.
-                uint loopTo = checked((uint)(Data.Length - 1));
+                uint loopTo = checked((uint)Data.Length);
                 for (uint i = 0; (i 
-                            <= loopTo); i++) {
+                            < loopTo); i++) {
                     SplittedData.Add(Microsoft.VisualBasic.CompilerServices.Conversions.ToString(Data.ElementAt((int)i)));
                 }
             }

@@ -135,55 +135,57 @@ namespace intelhex
             ushort LineCounter = 0;
 
             FileSystem.FileOpen(1, FileName, OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1);
-
-            while (!FileSystem.EOF(1)) {
-                DataLine = FileSystem.LineInput(1);
-                LineCounter++;
+            try {
+                while (!FileSystem.EOF(1)) {
+                    DataLine = FileSystem.LineInput(1);
+                    LineCounter++;
                 
-                // Trimming makes whitespace-only lines count as empty so they are skipped.
-                DataLine = Strings.Trim(DataLine);
+                    // Trimming makes whitespace-only lines count as empty so they are skipped.
+                    DataLine = Strings.Trim(DataLine);
 
-                if (String.Compare(DataLine, "", false) != 0) {
-                    CheckChecksumRecord(DataLine, LineCounter);
+                    if (String.Compare(DataLine, "", false) != 0) {
+                        CheckChecksumRecord(DataLine, LineCounter);
 
-                    DataLineLength = GetRecordLength(DataLine);
-                    DataRecordType = GetRecordType(DataLine);
+                        DataLineLength = GetRecordLength(DataLine);
+                        DataRecordType = GetRecordType(DataLine);
 
-                    DATA_ADDRESS = GetAddressOffset(DataLine);
-                    DATA_RECORD = GetDataRecord(DataLine);
+                        DATA_ADDRESS = GetAddressOffset(DataLine);
+                        DATA_RECORD = GetDataRecord(DataLine);
 
-                    // EOF detected - lets exit from import function
-                    if (DataRecordType == RECORD_TYPE_1) {
-                        break;
-                    }
-
-                    // normal intelhex data record
-                    if (DataRecordType == RECORD_TYPE_0) {
-                        // The upper 16 bits shift by 0x10000; with upper 0001 and offset 0010 the
-                        // base is 0x10010.
-                        base_address = DATA_BASE_ADDRESS * dmath.Conversions.HexToUInt32("10000") + DATA_ADDRESS;
-                        for (int i = 0; i <= DataLineLength - 1; i++)
-                        {
-                            MemoryCell.address = dmath.Conversions.IntToHex((ulong)(base_address + i), "");
-                            MemoryCell.data = GetDataByte(DATA_RECORD, (ushort)i);
-
-                            // The struct is copied into the list, so reusing one cell for every
-                            // byte is fine.
-                            FLASH.Add(MemoryCell);
+                        // EOF detected - lets exit from import function
+                        if (DataRecordType == RECORD_TYPE_1) {
+                            break;
                         }
-                    }
 
-                    // extended intelhex address
-                    if (DataRecordType == RECORD_TYPE_4)
-                    {
-                        // The new upper address applies to all following data records until the
-                        // next type 04 record.
-                        DATA_BASE_ADDRESS = GetAddressExtended(DataLine);
+                        // normal intelhex data record
+                        if (DataRecordType == RECORD_TYPE_0) {
+                            // The upper 16 bits shift by 0x10000; with upper 0001 and offset 0010 the
+                            // base is 0x10010.
+                            base_address = DATA_BASE_ADDRESS * dmath.Conversions.HexToUInt32("10000") + DATA_ADDRESS;
+                            for (int i = 0; i <= DataLineLength - 1; i++)
+                            {
+                                MemoryCell.address = dmath.Conversions.IntToHex((ulong)(base_address + i), "");
+                                MemoryCell.data = GetDataByte(DATA_RECORD, (ushort)i);
+
+                                // The struct is copied into the list, so reusing one cell for every
+                                // byte is fine.
+                                FLASH.Add(MemoryCell);
+                            }
+                        }
+
+                        // extended intelhex address
+                        if (DataRecordType == RECORD_TYPE_4)
+                        {
+                            // The new upper address applies to all following data records until the
+                            // next type 04 record.
+                            DATA_BASE_ADDRESS = GetAddressExtended(DataLine);
+                        }
                     }
                 }
             }
-
-            FileSystem.FileClose(1);
+            finally {
+                FileSystem.FileClose(1);
+            }
         }
 
         public Memory.cell GetData(UInt32 DataAddress)

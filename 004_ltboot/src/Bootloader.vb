@@ -48,8 +48,10 @@ Public Class Bootloader
     ''' </summary>
     Sub New(ByVal PortName As String, ByVal BaudRate As Integer, ByVal HexFileName As String)
         'Opens the com port with the defined settings 
-        SerialPort.PortName = Trim(PortName)
-        SerialPort.BaudRate = BaudRate
+        _PortName = Trim(PortName)
+        SerialPort.PortName = _PortName
+        _BaudRate = BaudRate
+        SerialPort.BaudRate = _BaudRate
         SerialPort.Open()
     End Sub
 
@@ -160,19 +162,21 @@ Public Class Bootloader
         cmd = "01 13 00"
         crc = ComputeCRC(cmd)
 
-        ' Both erase replies are read with the 10000 ms timeout. The default is put back only
-        ' after the second reply.
+        ' Both erase replies are read with the 10000 ms timeout. The default is put back after
+        ' the second reply, or when a reply times out.
         SetReadTimeOut(10000)
-        'Send serial command
-        SendCommand(BOOTLOADER_HEADER + cmd + crc)
+        Try
+            'Send serial command
+            SendCommand(BOOTLOADER_HEADER + cmd + crc)
 
-        Packet = ReadCommand()
-        Analyzer.ParseData(Packet)
+            Packet = ReadCommand()
+            Analyzer.ParseData(Packet)
 
-        Packet = ReadCommand()
-        Analyzer.ParseData(Packet)
-
-        SetReadTimeOut(BOOTLOADER_TIMEOUT)
+            Packet = ReadCommand()
+            Analyzer.ParseData(Packet)
+        Finally
+            SetReadTimeOut(BOOTLOADER_TIMEOUT)
+        End Try
     End Sub
 
     Function Command_GetDeviceVersion() As String
@@ -323,7 +327,7 @@ Public Class Bootloader
         SendCommand(BOOTLOADER_HEADER + cmd + crc)
 
         ' The first reply acknowledges the command and the second answers the data. A True from
-        ' ParseData on either ends the function with False.
+        ' ParseData on either ends the function with False; True means both were received.
         Packet = ReadCommand()
         result = Analyzer.ParseData(Packet)
         If result Then Return False 'Check that the command ACK has been received
@@ -331,7 +335,7 @@ Public Class Bootloader
         result = Analyzer.ParseData(Packet)
         If result Then Return False 'Check that the data ACK has been received
 
-        Return result
+        Return True
 
     End Function
 
@@ -360,7 +364,7 @@ Public Class Bootloader
         result = Analyzer.ParseData(Packet)
         If result Then Return False 'Check that the data ACK has been received
 
-        Return result
+        Return True
 
     End Function
 
@@ -391,7 +395,7 @@ Public Class Bootloader
         result = Analyzer.ParseData(Packet)
         If result Then Return False 'Check that the data ACK has been received
 
-        Return result
+        Return True
 
     End Function
 
@@ -502,13 +506,19 @@ Public Class Bootloader
     Function ReadCommand() As DataPacket
         Dim readByte As String
         Dim packet As New DataPacket
-        ' These counters and SystemState keep their values between calls. They are cleared only
-        ' after the second CRC byte of a complete packet.
+        ' These counters and SystemState are cleared after the second CRC byte of a complete
+        ' packet, and here, so that a frame cut short by a timeout is not continued.
         Static receiveString As String = ""
         Static headerCounter As UInt16 = 0
         Static infoCounter As UInt16 = 0
         Static dataCounter As UInt16 = 0
         Static crcCounter As UInt16 = 0
+        SystemState = STATE_WAIT_FOR_HEADER
+        headerCounter = 0
+        infoCounter = 0
+        dataCounter = 0
+        crcCounter = 0
+        receiveString = ""
 
         SerialPort.ReadTimeout = GetReadTimeOut() 'Set the timout for reading
 
@@ -548,6 +558,7 @@ Public Class Bootloader
             If SystemState = STATE_WAIT_DATA_COUNTER Then 'Wait for the number of Data bytes expected
                 packet.SetDataBytesCounter(readByte)
                 SystemState = STATE_WAIT_DATA 'proceed to the packet
+                If packet.GetDataBytesCounter() = 0 Then SystemState = STATE_WAIT_FOR_CRC 'no data: the CRC follows
             End If
             If SystemState = STATE_WAIT_INFO Then ' Wait for the rest of the info bytes
                 packet.AppendInfo(readByte)

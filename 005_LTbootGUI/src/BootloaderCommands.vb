@@ -133,10 +133,11 @@ Module BootloaderCommands
       AppendInfoTerminal("Bootloader Version : " + ReadingBootloaderVersion.Formatted, 2)
 
     Catch ex As Exception
+      CheckFlag = False
       TimeOutError()
     End Try
 
-    ' If an exception interrupts the reads, the flag keeps whatever value it had at that moment.
+    ' If an exception interrupts the reads, the device is not verified and the check fails.
     Return CheckFlag
   End Function
 
@@ -224,14 +225,14 @@ Module BootloaderCommands
 
       ActualAddress.Value = Import_Device.active_device.ConfigurationMemoryStartAddress
       FinalAddress.Value = Import_Device.active_device.ConfigurationMemorySize
-      FinalAddress = ActualAddress + FinalAddress
+      FinalAddress = ActualAddress + FinalAddress - 1
       AppendInfoTerminal("Cleaning Configuration Memory Table", 1)
       ConfigurationMemoryFill("FF")
       AppendInfoTerminal("Reading Configuration Memory.", 1)
-      GUI.ProgressBar1.Maximum = HexToUInt32(Import_Device.active_device.ConfigurationMemorySize) + 1
+      GUI.ProgressBar1.Maximum = HexToUInt32(Import_Device.active_device.ConfigurationMemorySize)
       GUI.ProgressBar1.Value = 0
-      ' The end is start plus size, inclusive, so size+1 single bytes are read. The progress
-      ' maximum of size+1 matches that count.
+      ' The end is start plus size minus 1, inclusive, so size single bytes are read. The progress
+      ' maximum of size matches that count.
       For Ik = ActualAddress.ToInt() To FinalAddress.ToInt()
         BlockData = bootloader.Command_ReadFLASH(IntToHex(Ik, ""), "01")
         AppendInfoTerminal("Read Configuration Memory Byte :" + IntToHex(Ik, ""), 3)
@@ -244,11 +245,11 @@ Module BootloaderCommands
 
       ActualAddress.Value = Import_Device.active_device.IDMemoryStartAddress
       FinalAddress.Value = Import_Device.active_device.IDMemorySize
-      FinalAddress = ActualAddress + FinalAddress
+      FinalAddress = ActualAddress + FinalAddress - 1
       AppendInfoTerminal("Cleaning ID Memory Table", 1)
       IDMemoryFill("FF")
       AppendInfoTerminal("Reading ID Memory.", 1)
-      GUI.ProgressBar1.Maximum = HexToUInt32(Import_Device.active_device.IDMemorySize) + 1
+      GUI.ProgressBar1.Maximum = HexToUInt32(Import_Device.active_device.IDMemorySize)
       GUI.ProgressBar1.Value = 0
       For Ik = ActualAddress.ToInt() To FinalAddress.ToInt()
         BlockData = bootloader.Command_ReadFLASH(IntToHex(Ik, ""), "01")
@@ -424,7 +425,8 @@ Module BootloaderCommands
             AppendInfoTerminal("Write EEPROM Memory Block :" + IntToHex(Ik, ""), 3)
             AppendInfoTerminal("Data : Empty block skipped.", 3)
           Else
-            bootloader.Command_WriteEEPROM(IntToHex(Ik, ""), BlockdataAscii)
+            ' The device counts EEPROM addresses from 0, as the reads and the check below do.
+            bootloader.Command_WriteEEPROM(IntToHex(Ik - ActualAddress.ToInt(), ""), BlockdataAscii)
             AppendInfoTerminal("Write EEPROM Memory Block :" + IntToHex(Ik, ""), 3)
             AppendInfoTerminal("Data :" + BlockdataAscii, 3)
           End If
@@ -519,7 +521,7 @@ Module BootloaderCommands
       ActualAddress.Value = Import_Device.active_device.ProgramMemoryStartAddress
       BootloaderSize.Value = Import_Bootloader_Info.active_bootloader.Size
       FinalAddress.Value = Import_Device.active_device.ProgramMemorySize
-      FinalAddress = FinalAddress - ActualAddress
+      FinalAddress = FinalAddress + ActualAddress
 
       AppendInfoTerminal("Erasing Program Memory.", 1)
       GUI.ProgressBar1.Maximum = ((FinalAddress - BootloaderSize).ToInt() - 2) / HexToUInt32(blocksize)
@@ -587,7 +589,7 @@ Module BootloaderCommands
       End If
       GUI.ProgressBar1.Value = 0
 
-      For Ik = ActualAddress.ToInt() To FinalAddress.ToInt() Step HexToUInt32(blocksize)
+      For Ik = ActualAddress.ToInt() To FinalAddress.ToInt() - 1 Step HexToUInt32(blocksize)
         bootloader.Command_DeleteFlash(IntToHex(Ik, ""))
         AppendInfoTerminal("Erase ID Memory Block :" + IntToHex(Ik, ""), 3)
         GUI.ProgressBar1.Value = GUI.ProgressBar1.Value + 1

@@ -75,7 +75,7 @@ Module Export_HEX_File
 
         With GUI
             .SaveFileDialog1.Filter = "Hex File (*.hex)|*.hex |Text File (*.txt)|*.txt"
-            .SaveFileDialog1.ShowDialog()
+            If .SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             If .SaveFileDialog1.FileName <> "" Then
                 ' Both filter choices go through the same Intel HEX exporter, so the .txt choice

@@ -2,7 +2,7 @@ Module Export_Log_File
     Public Sub ExportLogFile()
         With GUI
             .SaveFileDialog1.Filter = "Log File (*.log)|*.log |Text File (*.txt)|*.txt"
-            .SaveFileDialog1.ShowDialog()
+            If .SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             If .SaveFileDialog1.FileName <> "" Then
                 ' Output mode creates or truncates the file on channel 1, which is closed once the
@@ -10,9 +10,9 @@ Module Export_Log_File
                 FileOpen(1, .SaveFileDialog1.FileName, OpenMode.Output)
 
                 Dim szCompleteText As String = ""
-                Dim n As UInteger
+                Dim n As Integer
 
-                For n = 0 To CUInt(.ListBox_Terminal.Items.Count - 1)
+                For n = 0 To .ListBox_Terminal.Items.Count - 1
                     ' Each terminal line gets a newline, and PrintLine adds one more at the end.
                     szCompleteText += .ListBox_Terminal.Items(CInt(n))
                     szCompleteText += vbNewLine

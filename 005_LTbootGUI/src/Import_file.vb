@@ -48,7 +48,7 @@ Module Import_file
     ''' <summary>
     ''' setFileName must run before the date lookup, because getFileCreationDateAndTime reads the
     ''' stored name. Any exception, such as a missing or unparsable file, ends in a message box, and
-    ''' the write and check commands stay as they were.
+    ''' the write and check commands are disabled, since the views no longer hold a loaded file.
     ''' </summary>
     Public Sub SelectFile()
         Try
@@ -77,6 +77,10 @@ Module Import_file
                 GUI.ToolStrip_Device_FW_Check.Enabled = True
             End If
         Catch ex As Exception
+            GUI.ToolStrip_WriteDevice.Enabled = False
+            GUI.MenuItem_WriteDevice.Enabled = False
+            GUI.MenuItem_DeiveFWCheck.Enabled = False
+            GUI.ToolStrip_Device_FW_Check.Enabled = False
             MsgBox(ex.Message)
         End Try
     End Sub

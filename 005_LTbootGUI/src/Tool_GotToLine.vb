@@ -36,9 +36,8 @@ Public Class Tool_GotToLine
 
         Dim cell_index As Integer = 50
 
-        ' Each row covers 16 addresses, so the last accepted address is size minus 16; a size of
-        ' 8000 accepts up to 7FF0.
-        If (HexToUInt32(TextBox_HEX_address.Text) > (HexToUInt32(active_device.ProgramMemorySize) - 16)) Then
+        ' The last accepted address is size minus 1; a size of 8000 accepts up to 7FFF.
+        If (HexToUInt32(TextBox_HEX_address.Text) > (HexToUInt32(active_device.ProgramMemorySize) - 1)) Then
             MsgBox("The address you have selected is over the range supported by the active device.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Error")
             Exit Sub
         End If

@@ -116,9 +116,8 @@ Module Program
     Private Function Execute(ByVal Command As Byte, ByVal Info As List(Of Byte), ByVal Data As List(Of Byte), ByRef Payload As Byte()) As Byte
         Dim Address As UInteger = 0
         If Info.Count >= 5 Then Address = CUInt(Info(1)) << 24 Or CUInt(Info(2)) << 16 Or CUInt(Info(3)) << 8 Or Info(4)
-        ' EEPROM is written at the device's EEPROM start address but read from 0.
+        ' EEPROM is read and written from address 0.
         Dim Memory As Dictionary(Of UInteger, Byte) = If(Command = &H11 Or Command = &H13 Or Command = &H15, EEPROM, Flash)
-        If Memory Is EEPROM Then Address = Address And &HFFFFUI
 
         Select Case Command
             Case &H10, &H11
