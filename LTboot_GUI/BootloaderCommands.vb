@@ -7,7 +7,7 @@ Imports dmath.Conversions
 ''' </summary>
 Module BootloaderCommands
   Public WithEvents bootloader As New ltboot.Bootloader
-  Public WithEvents NewState As ltboot.DataParser = bootloader.Analyzer
+  Public WithEvents Analyzer As ltboot.DataParser = bootloader.Analyzer
   Public LTmessage As ltboot.Bootloader.LTbootInfo
   Private ListOfPorts As New List(Of String)
 #Region "Hardware Commands"
@@ -34,7 +34,7 @@ Module BootloaderCommands
     End If
   End Sub
 
-  Public Sub BootloaderInitialiazePort(ByVal PortName As String, ByVal BitRate As Integer)
+  Public Sub BootloaderInitializePort(ByVal PortName As String, ByVal BitRate As Integer)
     bootloader.PortName = PortName
     bootloader.BaudRate = BitRate
   End Sub
@@ -44,7 +44,7 @@ Module BootloaderCommands
   ''' definition. Both are set before the port is opened.
   ''' </summary>
   Public Sub BootloaderConnect()
-    BootloaderInitialiazePort(GUI.ComboBox_PortList.Text, Import_Bootloader_Info.active_bootloader.Bitrate)
+    BootloaderInitializePort(GUI.ComboBox_PortList.Text, Import_Bootloader_Info.active_bootloader.Bitrate)
     bootloader.PortOpen()
   End Sub
 
@@ -58,7 +58,7 @@ Module BootloaderCommands
 
   Public Sub Send_Command_LockBootloader()
     Try
-      bootloader.CommandLockBootlader()
+      bootloader.CommandLockBootloader()
       AppendInfoTerminal("The Bootloader is locked.", 1)
     Catch ex As Exception
       TimeOutError()
@@ -487,7 +487,7 @@ Module BootloaderCommands
 
       ' Configuration memory is only reported as skipped. No configuration data is written either
       ' way.
-      If Not GUI.CheckBox_Enable_Configuration_Porgramming.Checked Then
+      If Not GUI.CheckBox_Enable_Configuration_Programming.Checked Then
         AppendInfoTerminal("Configuration Memory programming has been skipped.", 2)
       End If
 
@@ -605,7 +605,7 @@ Module BootloaderCommands
   ''' Raised by the data parser when the device rejects a command because it is locked. The rejected
   ''' command's name is logged.
   ''' </summary>
-  Public Sub EventCommandLocked_Handler(Command As String) Handles NewState.EventCommandLocked
+  Public Sub EventCommandLocked_Handler(Command As String) Handles Analyzer.EventCommandLocked
     AppendInfoTerminal("The command cannot be executed since the bootloader is locked. " + _
                        "Command: " + Command, 1)
   End Sub

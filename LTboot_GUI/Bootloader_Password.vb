@@ -7,7 +7,7 @@ Public Class Bootloader_Password
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles Button1.Click
 
         Try
-            BootloaderCommands.bootloader.CommandUnlockBootlaoder(MaskedTextBox_Password.Text)
+            BootloaderCommands.bootloader.CommandUnlockBootloader(MaskedTextBox_Password.Text)
             AppendInfoTerminal("Unlock Password has been sent out.", 1)
         Catch ex As Exception
             TimeOutError()

@@ -30,7 +30,7 @@ Partial Class GUI
         Me.ToolStripMenuItem9 = New System.Windows.Forms.ToolStripSeparator()
         Me.GoToAddressToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ActionsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuItem_ConnectDeivice = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MenuItem_ConnectDevice = New System.Windows.Forms.ToolStripMenuItem()
         Me.MenuItem_DisconnectDevice = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStrip_RefreshPortList = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem6 = New System.Windows.Forms.ToolStripSeparator()
@@ -43,7 +43,7 @@ Partial Class GUI
         Me.MenuItem_EraseDevice = New System.Windows.Forms.ToolStripMenuItem()
         Me.MenuItem_ReadDevice = New System.Windows.Forms.ToolStripMenuItem()
         Me.MenuItem_WriteDevice = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuItem_DeiveFWCheck = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MenuItem_DeviceFWCheck = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem7 = New System.Windows.Forms.ToolStripSeparator()
         Me.MenuItem_ResetDevice = New System.Windows.Forms.ToolStripMenuItem()
         Me.SettingsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -195,7 +195,7 @@ Partial Class GUI
         Me.Label19 = New System.Windows.Forms.Label()
         Me.Parameter_Label_DeviceID = New System.Windows.Forms.Label()
         Me.Label17 = New System.Windows.Forms.Label()
-        Me.Paramerter_Label_Device = New System.Windows.Forms.Label()
+        Me.Parameter_Label_Device = New System.Windows.Forms.Label()
         Me.Parameter_Label_MemoryOrder = New System.Windows.Forms.Label()
         Me.Parameter_Label_WordSize = New System.Windows.Forms.Label()
         Me.Label11 = New System.Windows.Forms.Label()
@@ -206,7 +206,7 @@ Partial Class GUI
         Me.Parameter_Label_ConfigurationMemoryStartAddress = New System.Windows.Forms.Label()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.Label8 = New System.Windows.Forms.Label()
-        Me.CheckBox_Enable_Configuration_Porgramming = New System.Windows.Forms.CheckBox()
+        Me.CheckBox_Enable_Configuration_Programming = New System.Windows.Forms.CheckBox()
         Me.GroupBox3 = New System.Windows.Forms.GroupBox()
         Me.Parameter_Label_IDMemorySize = New System.Windows.Forms.Label()
         Me.Parameter_Label_IDMemoryStartAddress = New System.Windows.Forms.Label()
@@ -434,18 +434,18 @@ Partial Class GUI
         '
         'ActionsToolStripMenuItem
         '
-        Me.ActionsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItem_ConnectDeivice, Me.MenuItem_DisconnectDevice, Me.ToolStrip_RefreshPortList, Me.ToolStripMenuItem6, Me.MenuItem_DeviceInformation, Me.MenuItem_DeviceCheck, Me.ToolStripMenuItem4, Me.MenuItem_UnlockBootloader, Me.MenuItem_LockBootloader, Me.ToolStripMenuItem5, Me.MenuItem_EraseDevice, Me.MenuItem_ReadDevice, Me.MenuItem_WriteDevice, Me.MenuItem_DeiveFWCheck, Me.ToolStripMenuItem7, Me.MenuItem_ResetDevice})
+        Me.ActionsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItem_ConnectDevice, Me.MenuItem_DisconnectDevice, Me.ToolStrip_RefreshPortList, Me.ToolStripMenuItem6, Me.MenuItem_DeviceInformation, Me.MenuItem_DeviceCheck, Me.ToolStripMenuItem4, Me.MenuItem_UnlockBootloader, Me.MenuItem_LockBootloader, Me.ToolStripMenuItem5, Me.MenuItem_EraseDevice, Me.MenuItem_ReadDevice, Me.MenuItem_WriteDevice, Me.MenuItem_DeviceFWCheck, Me.ToolStripMenuItem7, Me.MenuItem_ResetDevice})
         Me.ActionsToolStripMenuItem.Name = "ActionsToolStripMenuItem"
         Me.ActionsToolStripMenuItem.Size = New System.Drawing.Size(59, 20)
         Me.ActionsToolStripMenuItem.Text = "&Actions"
         '
-        'MenuItem_ConnectDeivice
+        'MenuItem_ConnectDevice
         '
-        Me.MenuItem_ConnectDeivice.Image = CType(resources.GetObject("MenuItem_ConnectDeivice.Image"), System.Drawing.Image)
-        Me.MenuItem_ConnectDeivice.Name = "MenuItem_ConnectDeivice"
-        Me.MenuItem_ConnectDeivice.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.C), System.Windows.Forms.Keys)
-        Me.MenuItem_ConnectDeivice.Size = New System.Drawing.Size(210, 22)
-        Me.MenuItem_ConnectDeivice.Text = "&Connect Device"
+        Me.MenuItem_ConnectDevice.Image = CType(resources.GetObject("MenuItem_ConnectDevice.Image"), System.Drawing.Image)
+        Me.MenuItem_ConnectDevice.Name = "MenuItem_ConnectDevice"
+        Me.MenuItem_ConnectDevice.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.C), System.Windows.Forms.Keys)
+        Me.MenuItem_ConnectDevice.Size = New System.Drawing.Size(210, 22)
+        Me.MenuItem_ConnectDevice.Text = "&Connect Device"
         '
         'MenuItem_DisconnectDevice
         '
@@ -523,11 +523,11 @@ Partial Class GUI
         Me.MenuItem_WriteDevice.Size = New System.Drawing.Size(210, 22)
         Me.MenuItem_WriteDevice.Text = "&Write Device"
         '
-        'MenuItem_DeiveFWCheck
+        'MenuItem_DeviceFWCheck
         '
-        Me.MenuItem_DeiveFWCheck.Name = "MenuItem_DeiveFWCheck"
-        Me.MenuItem_DeiveFWCheck.Size = New System.Drawing.Size(210, 22)
-        Me.MenuItem_DeiveFWCheck.Text = "Device FW Check"
+        Me.MenuItem_DeviceFWCheck.Name = "MenuItem_DeviceFWCheck"
+        Me.MenuItem_DeviceFWCheck.Size = New System.Drawing.Size(210, 22)
+        Me.MenuItem_DeviceFWCheck.Text = "Device FW Check"
         '
         'ToolStripMenuItem7
         '
@@ -1648,7 +1648,7 @@ Partial Class GUI
         Me.GroupBox5.Controls.Add(Me.Label19)
         Me.GroupBox5.Controls.Add(Me.Parameter_Label_DeviceID)
         Me.GroupBox5.Controls.Add(Me.Label17)
-        Me.GroupBox5.Controls.Add(Me.Paramerter_Label_Device)
+        Me.GroupBox5.Controls.Add(Me.Parameter_Label_Device)
         Me.GroupBox5.Controls.Add(Me.Parameter_Label_MemoryOrder)
         Me.GroupBox5.Controls.Add(Me.Parameter_Label_WordSize)
         Me.GroupBox5.Controls.Add(Me.Label11)
@@ -1751,16 +1751,16 @@ Partial Class GUI
         Me.Label17.TabIndex = 14
         Me.Label17.Text = "Device ID :"
         '
-        'Paramerter_Label_Device
+        'Parameter_Label_Device
         '
-        Me.Paramerter_Label_Device.AutoSize = True
-        Me.Paramerter_Label_Device.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Paramerter_Label_Device.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
-        Me.Paramerter_Label_Device.Location = New System.Drawing.Point(104, 23)
-        Me.Paramerter_Label_Device.Name = "Paramerter_Label_Device"
-        Me.Paramerter_Label_Device.Size = New System.Drawing.Size(41, 13)
-        Me.Paramerter_Label_Device.TabIndex = 13
-        Me.Paramerter_Label_Device.Text = "Device"
+        Me.Parameter_Label_Device.AutoSize = True
+        Me.Parameter_Label_Device.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Parameter_Label_Device.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Parameter_Label_Device.Location = New System.Drawing.Point(104, 23)
+        Me.Parameter_Label_Device.Name = "Parameter_Label_Device"
+        Me.Parameter_Label_Device.Size = New System.Drawing.Size(41, 13)
+        Me.Parameter_Label_Device.TabIndex = 13
+        Me.Parameter_Label_Device.Text = "Device"
         '
         'Parameter_Label_MemoryOrder
         '
@@ -1823,7 +1823,7 @@ Partial Class GUI
         Me.GroupBox4.Controls.Add(Me.Parameter_Label_ConfigurationMemoryStartAddress)
         Me.GroupBox4.Controls.Add(Me.Label7)
         Me.GroupBox4.Controls.Add(Me.Label8)
-        Me.GroupBox4.Controls.Add(Me.CheckBox_Enable_Configuration_Porgramming)
+        Me.GroupBox4.Controls.Add(Me.CheckBox_Enable_Configuration_Programming)
         Me.GroupBox4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GroupBox4.ForeColor = System.Drawing.SystemColors.HotTrack
         Me.GroupBox4.Location = New System.Drawing.Point(393, 194)
@@ -1877,17 +1877,17 @@ Partial Class GUI
         Me.Label8.TabIndex = 1
         Me.Label8.Text = "Start Address :"
         '
-        'CheckBox_Enable_Configuration_Porgramming
+        'CheckBox_Enable_Configuration_Programming
         '
-        Me.CheckBox_Enable_Configuration_Porgramming.AutoSize = True
-        Me.CheckBox_Enable_Configuration_Porgramming.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.CheckBox_Enable_Configuration_Porgramming.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
-        Me.CheckBox_Enable_Configuration_Porgramming.Location = New System.Drawing.Point(10, 141)
-        Me.CheckBox_Enable_Configuration_Porgramming.Name = "CheckBox_Enable_Configuration_Porgramming"
-        Me.CheckBox_Enable_Configuration_Porgramming.Size = New System.Drawing.Size(122, 17)
-        Me.CheckBox_Enable_Configuration_Porgramming.TabIndex = 0
-        Me.CheckBox_Enable_Configuration_Porgramming.Text = "Enable programming"
-        Me.CheckBox_Enable_Configuration_Porgramming.UseVisualStyleBackColor = True
+        Me.CheckBox_Enable_Configuration_Programming.AutoSize = True
+        Me.CheckBox_Enable_Configuration_Programming.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CheckBox_Enable_Configuration_Programming.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.CheckBox_Enable_Configuration_Programming.Location = New System.Drawing.Point(10, 141)
+        Me.CheckBox_Enable_Configuration_Programming.Name = "CheckBox_Enable_Configuration_Programming"
+        Me.CheckBox_Enable_Configuration_Programming.Size = New System.Drawing.Size(122, 17)
+        Me.CheckBox_Enable_Configuration_Programming.TabIndex = 0
+        Me.CheckBox_Enable_Configuration_Programming.Text = "Enable programming"
+        Me.CheckBox_Enable_Configuration_Programming.UseVisualStyleBackColor = True
         '
         'GroupBox3
         '

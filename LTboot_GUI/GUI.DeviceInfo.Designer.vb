@@ -9,7 +9,7 @@ Partial Class GUI
     Friend WithEvents Label19 As System.Windows.Forms.Label
     Friend WithEvents Parameter_Label_DeviceID As System.Windows.Forms.Label
     Friend WithEvents Label17 As System.Windows.Forms.Label
-    Friend WithEvents Paramerter_Label_Device As System.Windows.Forms.Label
+    Friend WithEvents Parameter_Label_Device As System.Windows.Forms.Label
     Friend WithEvents Parameter_Label_MemoryOrder As System.Windows.Forms.Label
     Friend WithEvents Parameter_Label_ConfigurationMemorySize As System.Windows.Forms.Label
     Friend WithEvents Parameter_Label_ConfigurationMemoryStartAddress As System.Windows.Forms.Label

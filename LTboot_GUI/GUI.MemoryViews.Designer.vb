@@ -15,7 +15,7 @@ Partial Class GUI
     Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents Label8 As System.Windows.Forms.Label
-    Friend WithEvents CheckBox_Enable_Configuration_Porgramming As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_Enable_Configuration_Programming As System.Windows.Forms.CheckBox
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents Label6 As System.Windows.Forms.Label

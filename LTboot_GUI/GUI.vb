@@ -11,7 +11,7 @@ Partial Public Class GUI
     Friend WithEvents ListBox_Terminal As System.Windows.Forms.ListBox
     Friend WithEvents Button_Load_File As System.Windows.Forms.Button
     Friend WithEvents TextBox_Selected_File As System.Windows.Forms.TextBox
-    Friend WithEvents MenuItem_ConnectDeivice As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem_ConnectDevice As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuItem_DisconnectDevice As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuItem_DeviceInformation As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuItem_UnlockBootloader As System.Windows.Forms.ToolStripMenuItem
@@ -29,7 +29,7 @@ Partial Public Class GUI
     Friend WithEvents MenuItem_DeviceCheck As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStrip_ImportHexFile As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStrip_Device_FW_Check As System.Windows.Forms.ToolStripButton
-    Friend WithEvents MenuItem_DeiveFWCheck As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem_DeviceFWCheck As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
     Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
     Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
@@ -165,7 +165,7 @@ Partial Public Class GUI
         ToolStrip_Device_FW_Check.Enabled = False
         ToolStrip_RefreshPortList.Enabled = True
 
-        MenuItem_ConnectDeivice.Enabled = True
+        MenuItem_ConnectDevice.Enabled = True
         MenuItem_DisconnectDevice.Enabled = False
         MenuItem_DeviceInformation.Enabled = False
         MenuItem_UnlockBootloader.Enabled = False
@@ -177,7 +177,7 @@ Partial Public Class GUI
         MenuItem_DeviceCheck.Enabled = False
         MenuItem_ImportFile.Enabled = False
         MenuItem_ExportFile.Enabled = False
-        MenuItem_DeiveFWCheck.Enabled = False
+        MenuItem_DeviceFWCheck.Enabled = False
 
         Button_Load_File.Enabled = False
         ComboBox_BootloaderTypes.Enabled = True
@@ -334,7 +334,7 @@ Partial Public Class GUI
             ToolStrip_ImportHexFile.Enabled = True
             ToolStrip_RefreshPortList.Enabled = False
 
-            MenuItem_ConnectDeivice.Enabled = False
+            MenuItem_ConnectDevice.Enabled = False
             MenuItem_DisconnectDevice.Enabled = True
             MenuItem_DeviceInformation.Enabled = True
             MenuItem_UnlockBootloader.Enabled = True
@@ -443,7 +443,7 @@ Partial Public Class GUI
     End Sub
 
     'Open COM Port based on user selection
-    Private Sub OpenPortToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem_ConnectDeivice.Click
+    Private Sub OpenPortToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem_ConnectDevice.Click
 
         OpenCommunicationPort()
 
@@ -684,7 +684,7 @@ Partial Public Class GUI
         MenuItem_WriteDevice.Enabled = False
 
         ToolStrip_Device_FW_Check.Enabled = False
-        MenuItem_DeiveFWCheck.Enabled = False
+        MenuItem_DeviceFWCheck.Enabled = False
 
         ProgramMemoryFill("FF")
         AppendInfoTerminal("Cleaning Program Memory.", 1)
@@ -734,7 +734,7 @@ Partial Public Class GUI
 
     Private Sub GoToAddressToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GoToAddressToolStripMenuItem.Click
 
-        Tool_GotToLine.ShowDialog()
+        Tool_GoToLine.ShowDialog()
 
     End Sub
 
@@ -780,7 +780,7 @@ Partial Public Class GUI
     End Sub
 
 
-    Private Sub MenuItem_DeiveFWCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem_DeiveFWCheck.Click
+    Private Sub MenuItem_DeviceFWCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem_DeviceFWCheck.Click
 
         Send_Command_DeviceFWcheck(True)
 

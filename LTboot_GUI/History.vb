@@ -8,7 +8,7 @@ Public Class History
         Me.Close()
     End Sub
 
-    Private Sub Hisotory_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub History_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The text is rebuilt from empty on each Load, so only the lines below appear. Each line
         ' ends with vbCr rather than vbCrLf.
         History_RichText.Text = ""

@@ -76,9 +76,9 @@ Module Import_Configuration
 
         Param = GUI_conf.GetParameter(SETTING_ENABLE_CONFIGURATION_PROGRAMMING)
         If Param.Value = SETTING_ENABLED Then
-            GUI.CheckBox_Enable_Configuration_Porgramming.Checked = True
+            GUI.CheckBox_Enable_Configuration_Programming.Checked = True
         Else
-            GUI.CheckBox_Enable_Configuration_Porgramming.Checked = False
+            GUI.CheckBox_Enable_Configuration_Programming.Checked = False
         End If
 
         Param = GUI_conf.GetParameter(SETTING_ERASE_FLASH_BEFORE_PROGRAMMING)
@@ -195,7 +195,7 @@ Module Import_Configuration
     End Sub
 
     Public Sub UpdateEnableConfigurationProgramming()
-        If (GUI.CheckBox_Enable_Configuration_Porgramming.Checked = True) Then
+        If (GUI.CheckBox_Enable_Configuration_Programming.Checked = True) Then
             GUI_conf.UpdateParameter(SETTING_ENABLE_CONFIGURATION_PROGRAMMING, SETTING_ENABLED)
         Else
             GUI_conf.UpdateParameter(SETTING_ENABLE_CONFIGURATION_PROGRAMMING, SETTING_DISABLED)

@@ -148,7 +148,7 @@ Module Import_Device
     End Sub
 
     Public Sub ShowDeviceInfo()
-        GUI.Paramerter_Label_Device.Text = active_device.PN
+        GUI.Parameter_Label_Device.Text = active_device.PN
         GUI.Parameter_Label_WordSize.Text = active_device.WordSize
         GUI.Parameter_Label_DeviceID.Text = active_device.ID
         GUI.Parameter_Label_WordSize.Text = active_device.WordSize

@@ -73,13 +73,13 @@ Module Import_file
                 ' without an exception.
                 GUI.ToolStrip_WriteDevice.Enabled = True
                 GUI.MenuItem_WriteDevice.Enabled = True
-                GUI.MenuItem_DeiveFWCheck.Enabled = True
+                GUI.MenuItem_DeviceFWCheck.Enabled = True
                 GUI.ToolStrip_Device_FW_Check.Enabled = True
             End If
         Catch ex As Exception
             GUI.ToolStrip_WriteDevice.Enabled = False
             GUI.MenuItem_WriteDevice.Enabled = False
-            GUI.MenuItem_DeiveFWCheck.Enabled = False
+            GUI.MenuItem_DeviceFWCheck.Enabled = False
             GUI.ToolStrip_Device_FW_Check.Enabled = False
             MsgBox(ex.Message)
         End Try
@@ -391,7 +391,7 @@ Module Import_file
             ' Zero-padded to the digit count from ComputeAddressDigits for this region, so row 12
             ' with four digits shows as "0120 :".
             addressField = Hex(i * &H10)
-            Dim addressDigits As UInt16 = convertion_collection.ComputeAddressDigits(Import_Device.active_device.ProgramMemorySize)
+            Dim addressDigits As UInt16 = conversion_collection.ComputeAddressDigits(Import_Device.active_device.ProgramMemorySize)
 
             If (addressField.Length < addressDigits) Then
                 For k As Int16 = 0 To (addressDigits - addressField.Length) - 1
@@ -441,7 +441,7 @@ Module Import_file
             Dim CellArray(18) As String
             Dim addressField As String
             addressField = Hex(i * &H10)
-            Dim addressDigits As UInt16 = convertion_collection.ComputeAddressDigits(Import_Device.active_device.EEPROMMemorySize)
+            Dim addressDigits As UInt16 = conversion_collection.ComputeAddressDigits(Import_Device.active_device.EEPROMMemorySize)
 
             If (addressField.Length < addressDigits) Then
                 For k As Int16 = 0 To (addressDigits - addressField.Length) - 1
@@ -492,7 +492,7 @@ Module Import_file
             Dim CellArray(18) As String
             Dim addressField As String
             addressField = Hex(i * &H10)
-            Dim addressDigits As UInt16 = convertion_collection.ComputeAddressDigits(Import_Device.active_device.ConfigurationMemorySize)
+            Dim addressDigits As UInt16 = conversion_collection.ComputeAddressDigits(Import_Device.active_device.ConfigurationMemorySize)
 
             If (addressField.Length < addressDigits) Then
                 For k As Int16 = 0 To (addressDigits - addressField.Length) - 1
@@ -543,7 +543,7 @@ Module Import_file
             Dim CellArray(18) As String
             Dim addressField As String
             addressField = Hex(i * &H10)
-            Dim addressDigits As UInt16 = convertion_collection.ComputeAddressDigits(Import_Device.active_device.IDMemorySize)
+            Dim addressDigits As UInt16 = conversion_collection.ComputeAddressDigits(Import_Device.active_device.IDMemorySize)
 
             If (addressField.Length < addressDigits) Then
                 For k As Int16 = 0 To (addressDigits - addressField.Length) - 1

@@ -6,11 +6,11 @@ namespace dmath {
         /// Borders are inclusive and parsed as 32-bit hex; a left border greater than the right
         /// always gives false. Any unparsable value throws.
         /// </summary>
-        public static bool InRangeHEX(string LeftBorder, string RigthBorder, string Element)
+        public static bool InRangeHEX(string LeftBorder, string RightBorder, string Element)
         {
             bool Status;
             uint TmpLBorder = Conversions.HexToUInt32(LeftBorder);
-            uint TmpRBorder = Conversions.HexToUInt32(RigthBorder);
+            uint TmpRBorder = Conversions.HexToUInt32(RightBorder);
             uint TmpElement = Conversions.HexToUInt32(Element);
 
             if ((TmpElement >= TmpLBorder) & (TmpElement <= TmpRBorder)) {

@@ -107,7 +107,7 @@ Public Class Bootloader
         Return list
     End Function
 
-    Sub CommandLockBootlader()
+    Sub CommandLockBootloader()
         Dim Packet As DataPacket
         Dim crc As String = ""
         Dim cmd As String = ""
@@ -128,7 +128,7 @@ Public Class Bootloader
 
     End Sub
 
-    Sub CommandUnlockBootlaoder(ByVal Password As String)
+    Sub CommandUnlockBootloader(ByVal Password As String)
         Dim Packet As DataPacket
         Dim crc As String = ""
         Dim cmd As String = ""

@@ -13,7 +13,7 @@ Public Class ProgramJobTests
         Run(Sub()
                 Assert.True(Main.Visible)
                 Assert.False(MyProject.Forms.License.Visible)
-                Assert.Equal("DEMO8K", Main.Paramerter_Label_Device.Text)
+                Assert.Equal("DEMO8K", Main.Parameter_Label_Device.Text)
                 Assert.Equal("SERIAL", Main.ComboBox_BootloaderTypes.Text)
                 Assert.Equal("0x0001", Main.Parameter_Label_Boot_Type_ID.Text)
                 Assert.Equal(&H200, Main.ListView_Program_Memory.Items.Count)
@@ -31,7 +31,7 @@ Public Class ProgramJobTests
         Run(Sub()
                 Try
                     Main.ComboBox_Device.SelectedIndex = 1
-                    Assert.Equal("DEMO16K", Main.Paramerter_Label_Device.Text)
+                    Assert.Equal("DEMO16K", Main.Parameter_Label_Device.Text)
                     Assert.Equal("4000", Main.Parameter_Label_ProgramMemorySize.Text)
                     Assert.Equal(&H400, Main.ListView_Program_Memory.Items.Count)
                     Assert.Equal("DEMO16K", Main.Label_Device.Text)
@@ -39,7 +39,7 @@ Public Class ProgramJobTests
                 Finally
                     Main.ComboBox_Device.SelectedIndex = 0
                 End Try
-                Assert.Equal("DEMO8K", Main.Paramerter_Label_Device.Text)
+                Assert.Equal("DEMO8K", Main.Parameter_Label_Device.Text)
             End Sub)
     End Sub
 
@@ -85,7 +85,7 @@ Public Class ProgramJobTests
                 Assert.True(Main.ToolStrip_WriteDevice.Enabled)
                 AcceptFileDialog(Main.OpenFileDialog1, TempFile(":10080000"))
                 SelectFile()
-                Assert.False(Main.ToolStrip_WriteDevice.Enabled Or Main.MenuItem_DeiveFWCheck.Enabled)
+                Assert.False(Main.ToolStrip_WriteDevice.Enabled Or Main.MenuItem_DeviceFWCheck.Enabled)
                 setFileName("")
             End Sub)
     End Sub
@@ -176,7 +176,7 @@ Public Class ProgramJobTests
                 Assert.Equal(8, MyProject.Forms.Memory_Editor.check_HEX_format(8))
                 Assert.Equal(0, MyProject.Forms.Memory_Editor.check_HEX_format(Asc("G")))
 
-                Answer(Of Tool_GotToLine)(Sub(Dialog)
+                Answer(Of Tool_GoToLine)(Sub(Dialog)
                                               Dialog.TextBox_HEX_address.Text = "1A3"
                                               Dialog.Button1.PerformClick()
                                           End Sub)
@@ -185,7 +185,7 @@ Public Class ProgramJobTests
 
                 Dialogs.Clear()
                 Dim StillOpen As Boolean
-                Answer(Of Tool_GotToLine)(Sub(Dialog)
+                Answer(Of Tool_GoToLine)(Sub(Dialog)
                                               Dialog.TextBox_HEX_address.Text = "2000"
                                               Dialog.Button1.PerformClick()
                                               StillOpen = Dialog.Visible

@@ -3,7 +3,7 @@ Option Strict On
 
 Imports dmath
 
-Module convertion_collection
+Module conversion_collection
 
     ''' <summary>
     ''' Counts the digits of the last address, which is size minus one. Any failure returns 0.

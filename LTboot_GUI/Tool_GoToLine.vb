@@ -2,7 +2,7 @@ Imports ltboot
 Imports dmath
 Imports intelhex
 
-Public Class Tool_GotToLine
+Public Class Tool_GoToLine
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         GotoLine()
@@ -51,7 +51,7 @@ Public Class Tool_GotToLine
 
     End Sub
 
-    Private Sub Tool_GotToLine_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Tool_GoToLine_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         TextBox_HEX_address.Text = ""
         TextBox_HEX_address.Focus()

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class Tool_GotToLine
+Partial Class Tool_GoToLine
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -42,7 +42,7 @@ Partial Class Tool_GotToLine
         Me.Button1.Text = "Goto Address..."
         Me.Button1.UseVisualStyleBackColor = True
         '
-        'Tool_GotToLine
+        'Tool_GoToLine
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -50,7 +50,7 @@ Partial Class Tool_GotToLine
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.TextBox_HEX_address)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
-        Me.Name = "Tool_GotToLine"
+        Me.Name = "Tool_GoToLine"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Goto Address ..."
         Me.ResumeLayout(False)
