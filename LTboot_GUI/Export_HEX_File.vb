@@ -9,7 +9,6 @@ Module Export_HEX_File
     Public Sub ExportHEXFile()
 
         Dim IntelhexExportObj As New Export
-        Dim IntelhexMemoryObj As New Memory
 
         Dim memLocation As New List(Of Memory.cell)
         Dim memValue As New Memory.cell
@@ -17,7 +16,7 @@ Module Export_HEX_File
 
         Dim index, n As Integer
         Dim hexobj As New HEX64
-        For index = 0 To CInt(GUI.ListView_Program_Memory.Items.Count - 1)
+        For index = 0 To GUI.ListView_Program_Memory.Items.Count - 1
             For n = 1 To 16
                 ' The address is row*16 plus subitem-1, so row 3, subitem 5 gives 0x34. Program
                 ' memory starts at zero.
@@ -30,7 +29,7 @@ Module Export_HEX_File
 
             Next
         Next
-        For index = 0 To CInt(GUI.ListView_EEPROM_Memory.Items.Count - 1)
+        For index = 0 To GUI.ListView_EEPROM_Memory.Items.Count - 1
 
             For n = 1 To 16
                 hexobj.Value = Conversions.IntToHex(CULng((index * 16) + (n - 1)), "")
@@ -45,7 +44,7 @@ Module Export_HEX_File
 
             Next
         Next
-        For index = 0 To CInt(GUI.ListView_Configuration_Memory.Items.Count - 1)
+        For index = 0 To GUI.ListView_Configuration_Memory.Items.Count - 1
             For n = 1 To 16
                 hexobj.Value = Conversions.IntToHex(CULng((index * 16) + (n - 1)), "")
                 hexobj += Conversions.HexToUInt32(Import_Device.active_device.ConfigurationMemoryStartAddress)
@@ -59,7 +58,7 @@ Module Export_HEX_File
         Next
 
 
-        For index = 0 To CInt(GUI.ListView_ID_Memory.Items.Count - 1)
+        For index = 0 To GUI.ListView_ID_Memory.Items.Count - 1
             For n = 1 To 16
                 hexobj.Value = Conversions.IntToHex(CULng((index * 16) + (n - 1)), "")
                 hexobj += Conversions.HexToUInt32(Import_Device.active_device.IDMemoryStartAddress)

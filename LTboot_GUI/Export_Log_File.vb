@@ -14,7 +14,7 @@ Module Export_Log_File
 
                 For n = 0 To .ListBox_Terminal.Items.Count - 1
                     ' Each terminal line gets a newline, and PrintLine adds one more at the end.
-                    szCompleteText += .ListBox_Terminal.Items(CInt(n))
+                    szCompleteText += .ListBox_Terminal.Items(n)
                     szCompleteText += vbNewLine
                 Next
                 If .SaveFileDialog1.FilterIndex = 1 Then

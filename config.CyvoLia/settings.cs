@@ -618,7 +618,7 @@ namespace config.CyvoLia
             {
                 // Count() is known to be above zero here, so Count() - 1 cannot wrap around to
                 // uint.MaxValue.
-                var last = (uint)(Count() - 1);
+                var last = Count() - 1;
                 for (_i = 0; _i <= last; _i++)
                 {
                     // Counts entries whose name equals the group name, which is the number of

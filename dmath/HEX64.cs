@@ -187,7 +187,7 @@ namespace dmath
                 Length = (ushort)Temp_Data.Length;
                 // Complement text longer than 16 digits overflows in HexToUInt64; "FF..FF" of 16
                 // digits plus 1 wraps to 0, the two's complement of zero.
-                Temp_Data = Conversions.IntToHex(System.Convert.ToUInt64(unchecked(Conversions.HexToUInt64(Temp_Data) + 1)), "");
+                Temp_Data = Conversions.IntToHex(unchecked(Conversions.HexToUInt64(Temp_Data) + 1), "");
                 // A carry adds one digit, but IntToHex pads it to two, so dropping two characters
                 // restores the original width.
                 if ((Temp_Data.Length > Length)) {

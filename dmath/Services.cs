@@ -14,13 +14,13 @@ namespace dmath {
         {
             ushort Length = 0;
 
-            if ((checked(DataFormat) == DataFormat.ASCII)) {
+            if ((DataFormat == DataFormat.ASCII)) {
                 Length = checked((ushort)(ComputeMessageLength_ASCII(Data)));
             }
-            if ((checked(DataFormat) == DataFormat.HEX)) {
+            if ((DataFormat == DataFormat.HEX)) {
                 Length = checked((ushort)(ComputeMessageLength_Hex(Data)));
             }
-            if ((checked(DataFormat) == DataFormat.INT)) {
+            if ((DataFormat == DataFormat.INT)) {
                 Length = checked((ushort)(ComputeMessageLength_Int(Data)));
             }
             return Length;
@@ -33,13 +33,13 @@ namespace dmath {
         {
             List<string> SplittedData = new List<string>();
 
-            if ((checked(DataFormat) == DataFormat.ASCII)) {
+            if ((DataFormat == DataFormat.ASCII)) {
                 SplittedData = SplitMessage_ASCII(Data);
             }
-            if ((checked(DataFormat) == DataFormat.HEX)) {
+            if ((DataFormat == DataFormat.HEX)) {
                 SplittedData = SplitMessage_Hex(Data);
             }
-            if ((checked(DataFormat) == DataFormat.INT)) {
+            if ((DataFormat == DataFormat.INT)) {
                 SplittedData = SplitMessage_Int(Data);
             }
             return SplittedData;
@@ -55,7 +55,7 @@ namespace dmath {
             // Narrowing the Asc code to short with checked throws for codes above 32767.
             short DataNumeric = checked((short)Strings.Asc(Data));
 
-            if ((checked(DataFormat) == DataFormat.ASCII)) {
+            if ((DataFormat == DataFormat.ASCII)) {
                 // ASCII accepts any code below 256, so extended 8-bit characters also pass.
                 if ((DataNumeric < 256)) {
                     Status = true;
@@ -64,7 +64,7 @@ namespace dmath {
                     Status = false;
                 }
             }
-            else if ((checked(DataFormat) == DataFormat.HEX)) {
+            else if ((DataFormat == DataFormat.HEX)) {
                 if (((((DataNumeric > 57) 
                             | (DataNumeric < 48)) 
                             & ((DataNumeric < 97) 
@@ -76,7 +76,7 @@ namespace dmath {
                     Status = true;
                 }
             }
-            else if ((checked(DataFormat) == DataFormat.INT)) {
+            else if ((DataFormat == DataFormat.INT)) {
                 if ((((DataNumeric > 57) 
                             | (DataNumeric < 48)) 
                             & (DataNumeric > 32))) {
@@ -112,7 +112,6 @@ namespace dmath {
 
             string Data_Buffer = "";
             string Data_Temp = "";
-            ulong Data_Counter = System.Convert.ToUInt64(0);
 
             Data = Strings.Trim(Data);
 
@@ -131,13 +130,11 @@ namespace dmath {
                         Data_Buffer = (Data_Buffer + Data_Temp);
                     }
                     else if ((Data_Buffer.Length > 0)) {
-                        Data_Counter = System.Convert.ToUInt64(System.Convert.ToUInt64(++Data_Counter));
                         SplittedData.Add(Data_Buffer);
                         Data_Buffer = "";
                     }
                 }
             }
-            Data_Counter = System.Convert.ToUInt64(System.Convert.ToUInt64(++Data_Counter));
             // The final token is always added, so empty input yields a list holding one empty
             // string.
             SplittedData.Add(Data_Buffer);
@@ -188,7 +185,7 @@ namespace dmath {
         /// </summary>
         private static ulong ComputeMessageLength_Int(string Data)
         {
-            ulong RealStringLength = System.Convert.ToUInt64(0);
+            ulong RealStringLength = 0;
             
             int i = 0;
             bool Data_Encountered = false;
@@ -199,7 +196,7 @@ namespace dmath {
                 if ((Strings.Left(Strings.Right(Strings.Trim(Data), (Data.Length - i)), 1) == " ")) {
                     if (!Data_Encountered)
                     {
-                        RealStringLength = System.Convert.ToUInt64(System.Convert.ToUInt64(++RealStringLength));
+                        RealStringLength++;
                         Data_Encountered = true;
                     }
                 }
@@ -209,7 +206,7 @@ namespace dmath {
             }
             // Empty input counts zero tokens; any non-empty input counts at least one.
             if ((Data.Length > 0)) {
-                RealStringLength = System.Convert.ToUInt64(System.Convert.ToUInt64(++RealStringLength));
+                RealStringLength++;
             }
             return RealStringLength;
         }

@@ -30,8 +30,6 @@ namespace intelhex
             string TempString = "";
             ushort i;
 
-            HEX64 hexData = new HEX64("00");
-
             HEX64 expectedChecksum = new HEX64("00");
             HEX64 receivedChecksum = new HEX64("00");
             HEX64 hexAccu = new HEX64("00");
@@ -53,7 +51,6 @@ namespace intelhex
                 hexAccu += dmath.Conversions.HexToUInt64(Strings.Right(Strings.Left(TempString, i * 2), 2));
             }
 
-            expectedChecksum.Value = Strings.Right(hexAccu.Formatted, 2);
             // Only the low byte of the sum counts, and the record is valid when its two's
             // complement equals the stored checksum.
             expectedChecksum.Value = Strings.Right(hexAccu.TwoComplement, 2);
@@ -96,7 +93,7 @@ namespace intelhex
             DataLine = Strings.Left(DataLine, 7);
             DataLine = Strings.Right(DataLine, 4);
 
-            return (UInt32)dmath.Conversions.HexToUInt32(DataLine);
+            return dmath.Conversions.HexToUInt32(DataLine);
         }
 
         private UInt32 GetAddressExtended(string DataLine)

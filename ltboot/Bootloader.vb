@@ -310,7 +310,7 @@ Public Class Bootloader
         ' Pads Address with leading zeros to eight hex digits (four bytes), so 1F00 becomes
         ' 00001F00. An address longer than eight characters gives a negative value, and the
         ' conversion to UInt16 throws an OverflowException.
-        Dim addressDiff As UInt16 = Math.Round(8 - CDbl(Trim(Address.Length)))
+        Dim addressDiff As UInt16 = 8 - Address.Length
         Dim i As UInt16 = 0
 
         For i = 1 To addressDiff
@@ -344,7 +344,7 @@ Public Class Bootloader
         Dim result As Boolean
         Dim crc As String = ""
         Dim cmd As String = ""
-        Dim addressDiff As UInt16 = Math.Round(8 - CDbl(Trim(Address.Length)))
+        Dim addressDiff As UInt16 = 8 - Address.Length
         Dim i As UInt16 = 0
 
         For i = 1 To addressDiff
@@ -374,7 +374,7 @@ Public Class Bootloader
         Dim crc As String = ""
         Dim cmd As String = ""
         Dim dataLen As UInt16 = 0
-        Dim addressDiff As UInt16 = Math.Round(8 - CDbl(Trim(Address.Length)))
+        Dim addressDiff As UInt16 = 8 - Address.Length
         Dim i As UInt16 = 0
 
         For i = 1 To addressDiff
@@ -404,7 +404,7 @@ Public Class Bootloader
         Dim crc As String = ""
         Dim cmd As String = ""
         Dim List As New Collections.Generic.List(Of String)
-        Dim addressDiff As UInt16 = Math.Round(8 - CDbl(Trim(Address.Length)))
+        Dim addressDiff As UInt16 = 8 - Address.Length
         Dim i As UInt16 = 0
 
         For i = 1 To addressDiff
@@ -438,7 +438,7 @@ Public Class Bootloader
         Dim crc As String = ""
         Dim cmd As String = ""
         Dim List As New Collections.Generic.List(Of String)
-        Dim addressDiff As UInt16 = Math.Round(8 - CDbl(Trim(Address.Length)))
+        Dim addressDiff As UInt16 = 8 - Address.Length
         Dim i As UInt16 = 0
 
         For i = 1 To addressDiff
