@@ -59,7 +59,7 @@ Module BootloaderCommands
   Public Sub Send_Command_LockBootloader()
     Try
       bootloader.CommandLockBootloader()
-      AppendInfoTerminal("The Bootloader is locked.", 1)
+      AppendInfoTerminal("The Bootloader is locked.", INFO_LEVEL_1)
     Catch ex As Exception
       TimeOutError()
     End Try
@@ -70,10 +70,10 @@ Module BootloaderCommands
   ''' </summary>
   Public Sub Send_Command_SystemReset()
     Try
-      AppendInfoTerminal("----------------------------------------------------------------" + vbCrLf, 1)
+      AppendInfoTerminal(INFO_NEW_COMMAND_DELIMITER, INFO_LEVEL_1)
       ' The password dialog is modal, so it finishes before any command is sent to the device.
       If Import_Bootloader_Info.active_bootloader.Password = "ENABLED" Then
-        AppendInfoTerminal("The Bootloader requires a password.", 1)
+        AppendInfoTerminal("The Bootloader requires a password.", INFO_LEVEL_1)
         Bootloader_Password.ShowDialog()
       End If
       bootloader.Command_SystemReset()
@@ -96,41 +96,41 @@ Module BootloaderCommands
 
     Try
       ReadingDeviceID.Value = bootloader.Command_GetDeviceID()
-      AppendInfoTerminal("Send: Command_GetDeviceID", 3)
-      AppendInfoTerminal("Device ID : " + ReadingDeviceID.Formatted, 3)
+      AppendInfoTerminal("Send: Command_GetDeviceID", INFO_LEVEL_3)
+      AppendInfoTerminal("Device ID : " + ReadingDeviceID.Formatted, INFO_LEVEL_3)
       ' The comparison is on formatted hex text, so the definition strings must use the same
       ' format that HEX64.Formatted produces.
       If ReadingDeviceID.Formatted = Import_Device.active_device.ID Then
-        AppendInfoTerminal("Device ID Match: PASSED ", 2)
+        AppendInfoTerminal("Device ID Match: PASSED ", INFO_LEVEL_2)
       Else
         CheckFlag = False
-        AppendInfoTerminal("Device ID Mactch: FAILED ", 2)
+        AppendInfoTerminal("Device ID Mactch: FAILED ", INFO_LEVEL_2)
       End If
 
       ReadingDeviceVersion.Value = bootloader.Command_GetDeviceVersion()
-      AppendInfoTerminal("Send: Command_GetDeviceVersion", 3)
-      AppendInfoTerminal("Device Version : " + ReadingDeviceVersion.Formatted, 3)
+      AppendInfoTerminal("Send: Command_GetDeviceVersion", INFO_LEVEL_3)
+      AppendInfoTerminal("Device Version : " + ReadingDeviceVersion.Formatted, INFO_LEVEL_3)
       If ReadingDeviceVersion.Formatted = Import_Device.active_device.Version Then
-        AppendInfoTerminal("Device Version: PASSED", 2)
+        AppendInfoTerminal("Device Version: PASSED", INFO_LEVEL_2)
       Else
         CheckFlag = False
-        AppendInfoTerminal("Device Version: FAILED", 2)
+        AppendInfoTerminal("Device Version: FAILED", INFO_LEVEL_2)
       End If
 
       ReadingBootloaderTypeID.Value = bootloader.Command_GetBootloaderTypeID()
-      AppendInfoTerminal("Send: Command_GetBootloaderTypeID", 3)
-      AppendInfoTerminal("Bootloader Type ID: " + ReadingBootloaderTypeID.Formatted, 3)
+      AppendInfoTerminal("Send: Command_GetBootloaderTypeID", INFO_LEVEL_3)
+      AppendInfoTerminal("Bootloader Type ID: " + ReadingBootloaderTypeID.Formatted, INFO_LEVEL_3)
       If ReadingBootloaderTypeID.Formatted = Import_Bootloader_Info.active_bootloader.TypeID Then
-        AppendInfoTerminal("Bootloader Type ID: PASSED", 2)
+        AppendInfoTerminal("Bootloader Type ID: PASSED", INFO_LEVEL_2)
       Else
         CheckFlag = False
-        AppendInfoTerminal("Bootloader Type ID: FAILED", 2)
+        AppendInfoTerminal("Bootloader Type ID: FAILED", INFO_LEVEL_2)
       End If
 
       ' The bootloader version is only logged. It never affects the result.
       ReadingBootloaderVersion.Value = bootloader.Command_GetBootloaderVersion()
-      AppendInfoTerminal("Send: Command_GetBootloaderVersion", 3)
-      AppendInfoTerminal("Bootloader Version : " + ReadingBootloaderVersion.Formatted, 2)
+      AppendInfoTerminal("Send: Command_GetBootloaderVersion", INFO_LEVEL_3)
+      AppendInfoTerminal("Bootloader Version : " + ReadingBootloaderVersion.Formatted, INFO_LEVEL_2)
 
     Catch ex As Exception
       CheckFlag = False
@@ -161,17 +161,17 @@ Module BootloaderCommands
 
 
     Try
-      AppendInfoTerminal("----------------------------------------------------------------" + vbCrLf, 1)
+      AppendInfoTerminal(INFO_NEW_COMMAND_DELIMITER, INFO_LEVEL_1)
       GUI.ProgressBar1.Value = 0
       If Import_Bootloader_Info.active_bootloader.Password = "ENABLED" Then
-        AppendInfoTerminal("The Bootloader requires a password.", 1)
+        AppendInfoTerminal("The Bootloader requires a password.", INFO_LEVEL_1)
         Bootloader_Password.ShowDialog()
       End If
       If Send_Command_CheckDevice() Then
-        AppendInfoTerminal("Device Check: PASSED", 1)
+        AppendInfoTerminal("Device Check: PASSED", INFO_LEVEL_1)
       Else
-        AppendInfoTerminal("Device Check: FAILED", 1)
-        AppendInfoTerminal("The deivice is not matching. Reading process aborted.", 2)
+        AppendInfoTerminal("Device Check: FAILED", INFO_LEVEL_1)
+        AppendInfoTerminal("The deivice is not matching. Reading process aborted.", INFO_LEVEL_2)
         Exit Sub
       End If
 
@@ -180,85 +180,85 @@ Module BootloaderCommands
       ' This is the start address of the last block, because the For loop below includes its end
       ' value. Example: start 0, size 8000, block 40 gives last block 7FC0.
       FinalAddress = FinalAddress + ActualAddress - HexToUInt32(blocksize)
-      AppendInfoTerminal("Cleaning Program Memory Table", 1)
+      AppendInfoTerminal("Cleaning Program Memory Table", INFO_LEVEL_1)
       ' The table is filled with FF first, so cells that are never read keep the erased value
       ' rather than stale data.
       ProgramMemoryFill("FF")
-      AppendInfoTerminal("Reading Program Memory.", 1)
+      AppendInfoTerminal("Reading Program Memory.", INFO_LEVEL_1)
       ' The / operator yields a Double, and the assignment rounds it. Value must never exceed
       ' Maximum, or WinForms throws, and the Catch reports that as a timeout.
       GUI.ProgressBar1.Maximum = HexToUInt32(Import_Device.active_device.ProgramMemorySize) / HexToUInt32(blocksize)
       GUI.ProgressBar1.Value = 0
       For Ik = ActualAddress.ToInt() To FinalAddress.ToInt() Step HexToUInt32(blocksize)
         BlockData = bootloader.Command_ReadFLASH(IntToHex(Ik, ""), blocksize)
-        AppendInfoTerminal("Read Program Memory Block :" + IntToHex(Ik, ""), 3)
+        AppendInfoTerminal("Read Program Memory Block :" + IntToHex(Ik, ""), INFO_LEVEL_3)
         GUI.ProgressBar1.Value = GUI.ProgressBar1.Value + 1
 
         For Ij = 0 To HexToUInt32(blocksize) - 1
           sendDataToProgramMemoryListView(IntToHex(Ik + Ij, ""), BlockData(Ij))
         Next
       Next
-      AppendInfoTerminal("Program Memory has been read out.", 1)
+      AppendInfoTerminal("Program Memory has been read out.", INFO_LEVEL_1)
 
 
       ActualAddress.Value = 0
       FinalAddress.Value = Import_Device.active_device.EEPROMMemorySize
       FinalAddress = FinalAddress - HexToUInt32(blocksize)
-      AppendInfoTerminal("Cleaning EPPROM Memory Table", 1)
+      AppendInfoTerminal("Cleaning EPPROM Memory Table", INFO_LEVEL_1)
       EEPROMMemoryFill("FF")
-      AppendInfoTerminal("Reading EEPROM Memory.", 1)
+      AppendInfoTerminal("Reading EEPROM Memory.", INFO_LEVEL_1)
       GUI.ProgressBar1.Maximum = HexToUInt32(Import_Device.active_device.EEPROMMemorySize) / HexToUInt32(blocksize)
       GUI.ProgressBar1.Value = 0
       ' EEPROM is read with 0-based addresses, but rows are keyed by EEPROMMemoryStartAddress plus
       ' the offset.
       For Ik = ActualAddress.ToInt() To FinalAddress.ToInt() Step HexToUInt32(blocksize)
         BlockData = bootloader.Command_ReadEEPROM(IntToHex(Ik, ""), blocksize)
-        AppendInfoTerminal("Read EEPROM Memory Block :" + IntToHex(Ik, ""), 3)
+        AppendInfoTerminal("Read EEPROM Memory Block :" + IntToHex(Ik, ""), INFO_LEVEL_3)
         GUI.ProgressBar1.Value = GUI.ProgressBar1.Value + 1
 
         For Ij = 0 To HexToUInt32(blocksize) - 1
           sendDataToEEPROMMemoryListView(IntToHex(Ik + Ij + HexToUInt32(Import_Device.active_device.EEPROMMemoryStartAddress), ""), BlockData(Ij))
         Next
       Next
-      AppendInfoTerminal("EEPROM Memory has been read out.", 1)
+      AppendInfoTerminal("EEPROM Memory has been read out.", INFO_LEVEL_1)
 
 
       ActualAddress.Value = Import_Device.active_device.ConfigurationMemoryStartAddress
       FinalAddress.Value = Import_Device.active_device.ConfigurationMemorySize
       FinalAddress = ActualAddress + FinalAddress - 1
-      AppendInfoTerminal("Cleaning Configuration Memory Table", 1)
+      AppendInfoTerminal("Cleaning Configuration Memory Table", INFO_LEVEL_1)
       ConfigurationMemoryFill("FF")
-      AppendInfoTerminal("Reading Configuration Memory.", 1)
+      AppendInfoTerminal("Reading Configuration Memory.", INFO_LEVEL_1)
       GUI.ProgressBar1.Maximum = HexToUInt32(Import_Device.active_device.ConfigurationMemorySize)
       GUI.ProgressBar1.Value = 0
       ' The end is start plus size minus 1, inclusive, so size single bytes are read. The progress
       ' maximum of size matches that count.
       For Ik = ActualAddress.ToInt() To FinalAddress.ToInt()
         BlockData = bootloader.Command_ReadFLASH(IntToHex(Ik, ""), "01")
-        AppendInfoTerminal("Read Configuration Memory Byte :" + IntToHex(Ik, ""), 3)
+        AppendInfoTerminal("Read Configuration Memory Byte :" + IntToHex(Ik, ""), INFO_LEVEL_3)
         GUI.ProgressBar1.Value = GUI.ProgressBar1.Value + 1
 
         sendDataToConfigurationMemoryListView(IntToHex(Ik, ""), BlockData(0))
       Next
-      AppendInfoTerminal("Configuration Memory has been read out.", 1)
+      AppendInfoTerminal("Configuration Memory has been read out.", INFO_LEVEL_1)
 
 
       ActualAddress.Value = Import_Device.active_device.IDMemoryStartAddress
       FinalAddress.Value = Import_Device.active_device.IDMemorySize
       FinalAddress = ActualAddress + FinalAddress - 1
-      AppendInfoTerminal("Cleaning ID Memory Table", 1)
+      AppendInfoTerminal("Cleaning ID Memory Table", INFO_LEVEL_1)
       IDMemoryFill("FF")
-      AppendInfoTerminal("Reading ID Memory.", 1)
+      AppendInfoTerminal("Reading ID Memory.", INFO_LEVEL_1)
       GUI.ProgressBar1.Maximum = HexToUInt32(Import_Device.active_device.IDMemorySize)
       GUI.ProgressBar1.Value = 0
       For Ik = ActualAddress.ToInt() To FinalAddress.ToInt()
         BlockData = bootloader.Command_ReadFLASH(IntToHex(Ik, ""), "01")
-        AppendInfoTerminal("Read ID Memory Byte :" + IntToHex(Ik, ""), 3)
+        AppendInfoTerminal("Read ID Memory Byte :" + IntToHex(Ik, ""), INFO_LEVEL_3)
         GUI.ProgressBar1.Value = GUI.ProgressBar1.Value + 1
 
         sendDataToIDMemoryListView(IntToHex(Ik, ""), BlockData(0))
       Next
-      AppendInfoTerminal("ID Memory has been read out.", 1)
+      AppendInfoTerminal("ID Memory has been read out.", INFO_LEVEL_1)
 
     Catch ex As Exception
       TimeOutError()
@@ -288,18 +288,18 @@ Module BootloaderCommands
     Dim BootloaderSize As New dmath.HEX64
 
     Try
-      AppendInfoTerminal("----------------------------------------------------------------" + vbCrLf, 1)
+      AppendInfoTerminal(INFO_NEW_COMMAND_DELIMITER, INFO_LEVEL_1)
 
       GUI.ProgressBar1.Value = 0
       If Import_Bootloader_Info.active_bootloader.Password = "ENABLED" Then
-        AppendInfoTerminal("The Bootloader requires a password.", 1)
+        AppendInfoTerminal("The Bootloader requires a password.", INFO_LEVEL_1)
         Bootloader_Password.ShowDialog()
       End If
       If Send_Command_CheckDevice() Then
-        AppendInfoTerminal("Device Check: PASSED", 1)
+        AppendInfoTerminal("Device Check: PASSED", INFO_LEVEL_1)
       Else
-        AppendInfoTerminal("Device Check: FAILED", 1)
-        AppendInfoTerminal("The deivice is not matching. Programming aborted.", 2)
+        AppendInfoTerminal("Device Check: FAILED", INFO_LEVEL_1)
+        AppendInfoTerminal("The deivice is not matching. Programming aborted.", INFO_LEVEL_2)
         Exit Sub
       End If
 
@@ -308,21 +308,21 @@ Module BootloaderCommands
         If GUI.CheckBox_Enable_Flash_Programming.Checked Then
           Send_Command_EraseProgramMemory()
         Else
-          AppendInfoTerminal("Program Memory erase command has been skipped.", 2)
+          AppendInfoTerminal("Program Memory erase command has been skipped.", INFO_LEVEL_2)
         End If
       End If
       If GUI.CheckBox_Erase_ID_Memory_before_Programming.Checked Then
         If GUI.CheckBox_Enable_ID_Programming.Checked Then
           Send_Command_EraseIDMemory()
         Else
-          AppendInfoTerminal("ID Memory erase command has been skipped.", 2)
+          AppendInfoTerminal("ID Memory erase command has been skipped.", INFO_LEVEL_2)
         End If
       End If
       If GUI.CheckBox_Erase_EEPROM_before_Programming.Checked Then
         If GUI.CheckBox_Enable_EEPROM_Programming.Checked Then
           Send_Command_EraseEEPROMMemory()
         Else
-          AppendInfoTerminal("EEPROM Memory erase command has been skipped.", 2)
+          AppendInfoTerminal("EEPROM Memory erase command has been skipped.", INFO_LEVEL_2)
         End If
       End If
 
@@ -331,10 +331,10 @@ Module BootloaderCommands
       If Import_Bootloader_Info.active_bootloader.ReadbackEnable = "ENABLED" Then
         If GUI.CheckBox_Enable_Flash_Programming.Checked Then
           If Device_Information.IsResetVectorEmpty Then
-            AppendInfoTerminal("Reset Vector Empty: PASSED ", 1)
+            AppendInfoTerminal("Reset Vector Empty: PASSED ", INFO_LEVEL_1)
           Else
-            AppendInfoTerminal("Reset Vector Empty: FAILED ", 1)
-            AppendInfoTerminal("The deivice is not emmpty. Programming aborted.", 2)
+            AppendInfoTerminal("Reset Vector Empty: FAILED ", INFO_LEVEL_1)
+            AppendInfoTerminal("The deivice is not emmpty. Programming aborted.", INFO_LEVEL_2)
             Exit Sub
           End If
         End If
@@ -348,7 +348,7 @@ Module BootloaderCommands
         ActualAddress = ActualAddress + BootloaderSize
         FinalAddress.Value = Import_Device.active_device.ProgramMemorySize
 
-        AppendInfoTerminal("Writing Program Memory.", 1)
+        AppendInfoTerminal("Writing Program Memory.", INFO_LEVEL_1)
         GUI.ProgressBar1.Maximum = ((FinalAddress - BootloaderSize).ToInt() - 2) / HexToUInt32(blocksize)
         ' When the range is smaller than one block, the maximum would be 0 and the first increment
         ' would throw. A maximum of 1 allows that single step.
@@ -377,21 +377,21 @@ Module BootloaderCommands
           ' A block that is all FF is not sent, which saves a write for blocks that would stay in
           ' the erased state.
           If BlockdataAscii = EraseDataBlock Then
-            AppendInfoTerminal("Write Program Memory Block :" + IntToHex(Ik, ""), 3)
-            AppendInfoTerminal("Data : Empty block skipped.", 3)
+            AppendInfoTerminal("Write Program Memory Block :" + IntToHex(Ik, ""), INFO_LEVEL_3)
+            AppendInfoTerminal("Data : Empty block skipped.", INFO_LEVEL_3)
           Else
             bootloader.Command_WriteFlash(IntToHex(Ik, ""), BlockdataAscii)
-            AppendInfoTerminal("Write Program Memory Block :" + IntToHex(Ik, ""), 3)
-            AppendInfoTerminal("Data :" + BlockdataAscii, 3)
+            AppendInfoTerminal("Write Program Memory Block :" + IntToHex(Ik, ""), INFO_LEVEL_3)
+            AppendInfoTerminal("Data :" + BlockdataAscii, INFO_LEVEL_3)
           End If
           GUI.ProgressBar1.Value = GUI.ProgressBar1.Value + 1
 
         Next
 
 
-        AppendInfoTerminal("Program Memory has been written.", 1)
+        AppendInfoTerminal("Program Memory has been written.", INFO_LEVEL_1)
       Else
-        AppendInfoTerminal("Program Memory programming has been skipped.", 2)
+        AppendInfoTerminal("Program Memory programming has been skipped.", INFO_LEVEL_2)
       End If
 
 
@@ -400,7 +400,7 @@ Module BootloaderCommands
         FinalAddress.Value = Import_Device.active_device.EEPROMMemorySize
         FinalAddress = FinalAddress + ActualAddress
 
-        AppendInfoTerminal("Writing EEPROM Memory.", 1)
+        AppendInfoTerminal("Writing EEPROM Memory.", INFO_LEVEL_1)
         GUI.ProgressBar1.Maximum = (FinalAddress.ToInt() - ActualAddress.ToInt()) / HexToUInt32(blocksize)
         If GUI.ProgressBar1.Maximum = 0 Then
           GUI.ProgressBar1.Maximum = 1
@@ -422,19 +422,19 @@ Module BootloaderCommands
             BlockdataAscii = BlockdataAscii + GUI.ListView_EEPROM_Memory.Items.Item(Il).SubItems.Item(Im + 1).Text
           Next
           If BlockdataAscii = EraseDataBlock Then
-            AppendInfoTerminal("Write EEPROM Memory Block :" + IntToHex(Ik, ""), 3)
-            AppendInfoTerminal("Data : Empty block skipped.", 3)
+            AppendInfoTerminal("Write EEPROM Memory Block :" + IntToHex(Ik, ""), INFO_LEVEL_3)
+            AppendInfoTerminal("Data : Empty block skipped.", INFO_LEVEL_3)
           Else
             ' The device counts EEPROM addresses from 0, as the reads and the check below do.
             bootloader.Command_WriteEEPROM(IntToHex(Ik - ActualAddress.ToInt(), ""), BlockdataAscii)
-            AppendInfoTerminal("Write EEPROM Memory Block :" + IntToHex(Ik, ""), 3)
-            AppendInfoTerminal("Data :" + BlockdataAscii, 3)
+            AppendInfoTerminal("Write EEPROM Memory Block :" + IntToHex(Ik, ""), INFO_LEVEL_3)
+            AppendInfoTerminal("Data :" + BlockdataAscii, INFO_LEVEL_3)
           End If
           GUI.ProgressBar1.Value = GUI.ProgressBar1.Value + 1
         Next
-        AppendInfoTerminal("EEPROM Memory has been written.", 1)
+        AppendInfoTerminal("EEPROM Memory has been written.", INFO_LEVEL_1)
       Else
-        AppendInfoTerminal("EEPROM Memory programming has been skipped.", 2)
+        AppendInfoTerminal("EEPROM Memory programming has been skipped.", INFO_LEVEL_2)
       End If
 
 
@@ -451,7 +451,7 @@ Module BootloaderCommands
         FinalAddress.Value = Import_Device.active_device.IDMemorySize
         FinalAddress = FinalAddress + ActualAddress
 
-        AppendInfoTerminal("Writing ID Memory.", 1)
+        AppendInfoTerminal("Writing ID Memory.", INFO_LEVEL_1)
         GUI.ProgressBar1.Maximum = (FinalAddress.ToInt() - ActualAddress.ToInt()) / HexToUInt32(blocksize)
         If GUI.ProgressBar1.Maximum = 0 Then
           GUI.ProgressBar1.Maximum = 1
@@ -471,28 +471,28 @@ Module BootloaderCommands
             BlockdataAscii = BlockdataAscii + GUI.ListView_ID_Memory.Items(Il).SubItems(Im + 1).Text
           Next
           If BlockdataAscii = EraseDataBlock Then
-            AppendInfoTerminal("Write ID Memory Block :" + IntToHex(Ik, ""), 3)
-            AppendInfoTerminal("Data : Empty block skipped.", 3)
+            AppendInfoTerminal("Write ID Memory Block :" + IntToHex(Ik, ""), INFO_LEVEL_3)
+            AppendInfoTerminal("Data : Empty block skipped.", INFO_LEVEL_3)
           Else
             bootloader.Command_WriteFlash(IntToHex(Ik, ""), BlockdataAscii)
-            AppendInfoTerminal("Write ID Memory Block :" + IntToHex(Ik, ""), 3)
-            AppendInfoTerminal("Data :" + BlockdataAscii, 3)
+            AppendInfoTerminal("Write ID Memory Block :" + IntToHex(Ik, ""), INFO_LEVEL_3)
+            AppendInfoTerminal("Data :" + BlockdataAscii, INFO_LEVEL_3)
           End If
           GUI.ProgressBar1.Value = GUI.ProgressBar1.Value + 1
         Next
-        AppendInfoTerminal("ID Memory has been written.", 1)
+        AppendInfoTerminal("ID Memory has been written.", INFO_LEVEL_1)
       Else
-        AppendInfoTerminal("ID Memory programming has been skipped.", 2)
+        AppendInfoTerminal("ID Memory programming has been skipped.", INFO_LEVEL_2)
       End If
 
       ' Configuration memory is only reported as skipped. No configuration data is written either
       ' way.
       If Not GUI.CheckBox_Enable_Configuration_Programming.Checked Then
-        AppendInfoTerminal("Configuration Memory programming has been skipped.", 2)
+        AppendInfoTerminal("Configuration Memory programming has been skipped.", INFO_LEVEL_2)
       End If
 
-      AppendInfoTerminal("Device Programming completed.", 1)
-      AppendInfoTerminal("Programmed device counter : " + Str(ProgrammedDevicesCounter), 1)
+      AppendInfoTerminal("Device Programming completed.", INFO_LEVEL_1)
+      AppendInfoTerminal("Programmed device counter : " + Str(ProgrammedDevicesCounter), INFO_LEVEL_1)
 
       If GUI.CheckBox_Check_Memory_After_Programming.Checked Then
         ' Passes False because the identity check and password prompt already ran at the start of
@@ -523,7 +523,7 @@ Module BootloaderCommands
       FinalAddress.Value = Import_Device.active_device.ProgramMemorySize
       FinalAddress = FinalAddress + ActualAddress
 
-      AppendInfoTerminal("Erasing Program Memory.", 1)
+      AppendInfoTerminal("Erasing Program Memory.", INFO_LEVEL_1)
       GUI.ProgressBar1.Maximum = ((FinalAddress - BootloaderSize).ToInt() - 2) / HexToUInt32(blocksize)
       If GUI.ProgressBar1.Maximum = 0 Then
         GUI.ProgressBar1.Maximum = 1
@@ -534,10 +534,10 @@ Module BootloaderCommands
       ' erased.
       For Ik = ActualAddress.ToInt() + HexToUInt32(Import_Bootloader_Info.active_bootloader.Size) To FinalAddress.ToInt() - 1 Step HexToUInt32(blocksize)
         bootloader.Command_DeleteFlash(IntToHex(Ik, ""))
-        AppendInfoTerminal("Erase Program Memory Block :" + IntToHex(Ik, ""), 3)
+        AppendInfoTerminal("Erase Program Memory Block :" + IntToHex(Ik, ""), INFO_LEVEL_3)
         GUI.ProgressBar1.Value = GUI.ProgressBar1.Value + 1
       Next
-      AppendInfoTerminal("Program Memory has been erased.", 1)
+      AppendInfoTerminal("Program Memory has been erased.", INFO_LEVEL_1)
 
     Catch ex As Exception
       TimeOutError()
@@ -551,9 +551,9 @@ Module BootloaderCommands
 
     Try
 
-      AppendInfoTerminal("Erasing EEPROM Memory.", 1)
+      AppendInfoTerminal("Erasing EEPROM Memory.", INFO_LEVEL_1)
       bootloader.Command_DeleteEEPROM()
-      AppendInfoTerminal("EEPROM Memory has been erased.", 1)
+      AppendInfoTerminal("EEPROM Memory has been erased.", INFO_LEVEL_1)
 
     Catch ex As Exception
       TimeOutError()
@@ -582,7 +582,7 @@ Module BootloaderCommands
       FinalAddress.Value = Import_Device.active_device.IDMemorySize
       FinalAddress = ActualAddress + FinalAddress
 
-      AppendInfoTerminal("Erasing ID Memory.", 1)
+      AppendInfoTerminal("Erasing ID Memory.", INFO_LEVEL_1)
       GUI.ProgressBar1.Maximum = HexToUInt32(Import_Device.active_device.IDMemorySize) / HexToUInt32(blocksize)
       If GUI.ProgressBar1.Maximum = 0 Then
         GUI.ProgressBar1.Maximum = 1
@@ -591,10 +591,10 @@ Module BootloaderCommands
 
       For Ik = ActualAddress.ToInt() To FinalAddress.ToInt() - 1 Step HexToUInt32(blocksize)
         bootloader.Command_DeleteFlash(IntToHex(Ik, ""))
-        AppendInfoTerminal("Erase ID Memory Block :" + IntToHex(Ik, ""), 3)
+        AppendInfoTerminal("Erase ID Memory Block :" + IntToHex(Ik, ""), INFO_LEVEL_3)
         GUI.ProgressBar1.Value = GUI.ProgressBar1.Value + 1
       Next
-      AppendInfoTerminal("ID Memory has been erased.", 1)
+      AppendInfoTerminal("ID Memory has been erased.", INFO_LEVEL_1)
 
     Catch ex As Exception
       TimeOutError()
@@ -607,7 +607,7 @@ Module BootloaderCommands
   ''' </summary>
   Public Sub EventCommandLocked_Handler(Command As String) Handles Analyzer.EventCommandLocked
     AppendInfoTerminal("The command cannot be executed since the bootloader is locked. " + _
-                       "Command: " + Command, 1)
+                       "Command: " + Command, INFO_LEVEL_1)
   End Sub
 
   ''' <summary>
@@ -615,8 +615,8 @@ Module BootloaderCommands
   ''' that are not timeouts.
   ''' </summary>
   Public Sub TimeOutError()
-    AppendInfoTerminal("Communication Timeout error.", 1)
-    AppendInfoTerminal("Error - Make sure that the system is in Bootloader mode.", 2)
+    AppendInfoTerminal("Communication Timeout error.", INFO_LEVEL_1)
+    AppendInfoTerminal("Error - Make sure that the system is in Bootloader mode.", INFO_LEVEL_2)
   End Sub
 
   ''' <summary>
@@ -635,20 +635,20 @@ Module BootloaderCommands
 
 
     Try
-      AppendInfoTerminal("----------------------------------------------------------------" + vbCrLf, 1)
+      AppendInfoTerminal(INFO_NEW_COMMAND_DELIMITER, INFO_LEVEL_1)
       GUI.ProgressBar1.Value = 0
 
       If CheckDevice Then
         If Import_Bootloader_Info.active_bootloader.Password = "ENABLED" Then
-          AppendInfoTerminal("The Bootloader requires a password.", 1)
+          AppendInfoTerminal("The Bootloader requires a password.", INFO_LEVEL_1)
           Bootloader_Password.ShowDialog()
         End If
 
         If Send_Command_CheckDevice() Then
-          AppendInfoTerminal("Device Check: PASSED", 1)
+          AppendInfoTerminal("Device Check: PASSED", INFO_LEVEL_1)
         Else
-          AppendInfoTerminal("Device Check: FAILED", 1)
-          AppendInfoTerminal("The deivice is not matching. Device FW Check process aborted.", 2)
+          AppendInfoTerminal("Device Check: FAILED", INFO_LEVEL_1)
+          AppendInfoTerminal("The deivice is not matching. Device FW Check process aborted.", INFO_LEVEL_2)
           Exit Sub
         End If
       End If
@@ -661,7 +661,7 @@ Module BootloaderCommands
       FinalAddress = FinalAddress - HexToUInt32(blocksize)
 
 
-      AppendInfoTerminal("Checking data within the Program Memory...", 1)
+      AppendInfoTerminal("Checking data within the Program Memory...", INFO_LEVEL_1)
       GUI.ProgressBar1.Maximum = HexToUInt32(Import_Device.active_device.ProgramMemorySize) / HexToUInt32(blocksize)
       GUI.ProgressBar1.Value = 0
       For Ik = ActualAddress.ToInt() To FinalAddress.ToInt() Step HexToUInt32(blocksize)
@@ -671,7 +671,7 @@ Module BootloaderCommands
         For Ij = 0 To HexToUInt32(blocksize) - 1
           If GetDataFromProgramMemoryListView(IntToHex(Ik + Ij, "")) <> BlocksData(Ij) Then
             AppendInfoTerminal("Memory Error - Address : " + IntToHex(Ik + Ij, "") + "  Readback: " + BlocksData(Ij) _
-                               + " instead of " + GetDataFromProgramMemoryListView(IntToHex(Ik + Ij, "")), 3)
+                               + " instead of " + GetDataFromProgramMemoryListView(IntToHex(Ik + Ij, "")), INFO_LEVEL_3)
             ' A mismatch is logged and flagged, but checking continues, so every differing address
             ' is reported before the final message box.
             ReadbackError = True
@@ -685,7 +685,7 @@ Module BootloaderCommands
       FinalAddress.Value = Import_Device.active_device.EEPROMMemorySize
       FinalAddress = FinalAddress - HexToUInt32(blocksize)
 
-      AppendInfoTerminal("Checking data within the EEPROM Memory...", 1)
+      AppendInfoTerminal("Checking data within the EEPROM Memory...", INFO_LEVEL_1)
       GUI.ProgressBar1.Maximum = HexToUInt32(Import_Device.active_device.EEPROMMemorySize) / HexToUInt32(blocksize)
       GUI.ProgressBar1.Value = 0
       For Ik = ActualAddress.ToInt() To FinalAddress.ToInt() Step HexToUInt32(blocksize)
@@ -695,7 +695,7 @@ Module BootloaderCommands
         For Ij = 0 To HexToUInt32(blocksize) - 1
           If GetDataFromEEPROMMemoryListView(IntToHex(Ik + Ij + HexToUInt32(Import_Device.active_device.EEPROMMemoryStartAddress), "")) <> BlocksData(Ij) Then
             AppendInfoTerminal("Memory Error - Address : " + IntToHex(Ik + Ij, "") + "  Readback: " + BlocksData(Ij) _
-                               + " instead of " + GetDataFromEEPROMMemoryListView(IntToHex(Ik + Ij + HexToUInt32(Import_Device.active_device.EEPROMMemoryStartAddress), "")), 3)
+                               + " instead of " + GetDataFromEEPROMMemoryListView(IntToHex(Ik + Ij + HexToUInt32(Import_Device.active_device.EEPROMMemoryStartAddress), "")), INFO_LEVEL_3)
             ReadbackError = True
           End If
         Next
@@ -707,7 +707,7 @@ Module BootloaderCommands
       ' start 200000, size 8 gives 200000 to 200007.
       FinalAddress = ActualAddress + FinalAddress - 1
 
-      AppendInfoTerminal("Checking data within the ID Memory.", 1)
+      AppendInfoTerminal("Checking data within the ID Memory.", INFO_LEVEL_1)
       GUI.ProgressBar1.Maximum = HexToUInt32(Import_Device.active_device.IDMemorySize)
       GUI.ProgressBar1.Value = 0
       For Ik = ActualAddress.ToInt() To FinalAddress.ToInt()
@@ -716,16 +716,16 @@ Module BootloaderCommands
 
         If GetDataFromIDMemoryListView(IntToHex(Ik, "")) <> BlocksData(0) Then
           AppendInfoTerminal("Memory Error - Address : " + IntToHex(Ik, "") + "  Readback: " + BlocksData(0) _
-                             + " instead of " + GetDataFromIDMemoryListView(IntToHex(Ik, "")), 3)
+                             + " instead of " + GetDataFromIDMemoryListView(IntToHex(Ik, "")), INFO_LEVEL_3)
           ReadbackError = True
         End If
       Next
 
       If ReadbackError Then
-        AppendInfoTerminal("Error - The Device memory does not match the reference data.", 1)
+        AppendInfoTerminal("Error - The Device memory does not match the reference data.", INFO_LEVEL_1)
         MsgBox("Error - The Device memory does not match the reference data.", vbExclamation)
       Else
-        AppendInfoTerminal("The Device memory matches the reference data.", 1)
+        AppendInfoTerminal("The Device memory matches the reference data.", INFO_LEVEL_1)
         MsgBox("The Device memory matches the reference data.", vbInformation)
       End If
 

@@ -8,7 +8,7 @@ Public Class Bootloader_Password
 
         Try
             BootloaderCommands.bootloader.CommandUnlockBootloader(MaskedTextBox_Password.Text)
-            AppendInfoTerminal("Unlock Password has been sent out.", 1)
+            AppendInfoTerminal("Unlock Password has been sent out.", INFO_LEVEL_1)
         Catch ex As Exception
             TimeOutError()
         End Try

@@ -19,7 +19,7 @@ Public Class Device_Information
         ' gives 0x0800.
         hexObj += Conversions.HexToUInt32(Import_Bootloader_Info.active_bootloader.Size)
 
-        AppendInfoTerminal("Checking Reset Vector...", 3)
+        AppendInfoTerminal("Checking Reset Vector...", INFO_LEVEL_3)
 
         temp_list = BootloaderCommands.bootloader.Command_ReadFLASH(hexObj.Value, dataCountString)
 
@@ -34,23 +34,23 @@ Public Class Device_Information
     End Function
     Public Sub DeviceCheck()
         Try
-            AppendInfoTerminal("----------------------------------------------------------------" & vbNewLine, 1)
+            AppendInfoTerminal(INFO_NEW_COMMAND_DELIMITER, INFO_LEVEL_1)
 
             If Import_Bootloader_Info.active_bootloader.Password = "ENABLED" Then
-                AppendInfoTerminal("The Bootloader requires a password.", 1)
+                AppendInfoTerminal("The Bootloader requires a password.", INFO_LEVEL_1)
                 ' ShowDialog blocks, so the password is handled before any flash read below.
                 Bootloader_Password.ShowDialog()
             End If
             If IsResetVectorEmpty() Then
-                AppendInfoTerminal("Reset Vector Empty: PASSED ", 1)
+                AppendInfoTerminal("Reset Vector Empty: PASSED ", INFO_LEVEL_1)
             Else
-                AppendInfoTerminal("Reset Vector Empty: FAILED ", 1)
+                AppendInfoTerminal("Reset Vector Empty: FAILED ", INFO_LEVEL_1)
             End If
             If (BootloaderCommands.Send_Command_CheckDevice()) Then
 
-                AppendInfoTerminal("Device Check: PASSED", 1)
+                AppendInfoTerminal("Device Check: PASSED", INFO_LEVEL_1)
             Else
-                AppendInfoTerminal("Device Check: FAILED", 1)
+                AppendInfoTerminal("Device Check: FAILED", INFO_LEVEL_1)
             End If
 
         Catch ex As Exception

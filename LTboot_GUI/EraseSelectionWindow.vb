@@ -58,12 +58,12 @@ Public Class EraseSelectionWindow
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         Try
-            AppendInfoTerminal("----------------------------------------------------------------" + vbNewLine, 1)
+            AppendInfoTerminal(INFO_NEW_COMMAND_DELIMITER, INFO_LEVEL_1)
 
             ' The password dialog is modal and its result is not checked, so the device check
             ' follows whether a password was sent or the dialog was cancelled.
             If Import_Bootloader_Info.active_bootloader.Password = "ENABLED" Then
-                AppendInfoTerminal("The Bootloader requires a password.", 1)
+                AppendInfoTerminal("The Bootloader requires a password.", INFO_LEVEL_1)
                 Bootloader_Password.ShowDialog()
             End If
 
@@ -73,10 +73,10 @@ Public Class EraseSelectionWindow
             ' No area is erased unless the device check passes. On failure, Exit Sub skips
             ' Me.Close, so this window stays open.
             If Send_Command_CheckDevice() = True Then
-                AppendInfoTerminal("Device Check: PASSED", 1)
+                AppendInfoTerminal("Device Check: PASSED", INFO_LEVEL_1)
             Else
-                AppendInfoTerminal("Device Check: FAILED", 1)
-                AppendInfoTerminal("The deivice is not matching. Erase process aborted.", 2)
+                AppendInfoTerminal("Device Check: FAILED", INFO_LEVEL_1)
+                AppendInfoTerminal("The deivice is not matching. Erase process aborted.", INFO_LEVEL_2)
                 Exit Sub
             End If
 

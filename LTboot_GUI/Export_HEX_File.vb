@@ -91,7 +91,7 @@ Module Export_HEX_File
 
                 FileClose(1)
 
-                AppendInfoTerminal("Exported File: " & .SaveFileDialog1.FileName, 1)
+                AppendInfoTerminal("Exported File: " & .SaveFileDialog1.FileName, INFO_LEVEL_1)
             End If
         End With
 

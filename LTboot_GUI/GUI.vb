@@ -113,19 +113,19 @@ Partial Public Class GUI
 
         ImportConfiguration()
 
-        AppendInfoTerminal("GUI Configuration Loaded.", 1)
+        AppendInfoTerminal("GUI Configuration Loaded.", INFO_LEVEL_1)
 
         ' The device list must be loaded before SetActiveDevice picks an entry from it.
         ImportDevice()
 
-        AppendInfoTerminal("Device List Loaded.", 1)
+        AppendInfoTerminal("Device List Loaded.", INFO_LEVEL_1)
 
         SetActiveDevice()
 
         ' The bootloader types must be loaded before SetActiveBootloader.
         ImportBootloaderTypes()
 
-        AppendInfoTerminal("Bootloader List Loaded.", 1)
+        AppendInfoTerminal("Bootloader List Loaded.", INFO_LEVEL_1)
 
         SetActiveBootloader()
 
@@ -258,7 +258,7 @@ Partial Public Class GUI
 
         ' The three level items act as one choice, so each handler checks its own item and
         ' unchecks the other two.
-        InfoLevel = 1
+        InfoLevel = INFO_LEVEL_1
 
         Debug_Level_1.Checked = True
         Debug_Level_2.Checked = False
@@ -269,7 +269,7 @@ Partial Public Class GUI
     'Sets Info level to 2, additional information is shown in the info terminal
     Private Sub Debug_Level_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Debug_Level_2.Click
 
-        InfoLevel = 2
+        InfoLevel = INFO_LEVEL_2
 
         Debug_Level_1.Checked = False
         Debug_Level_2.Checked = True
@@ -280,7 +280,7 @@ Partial Public Class GUI
     'Sets Info level to 3, Full information is shown in the info terminal
     Private Sub Debug_Level_3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Debug_Level_3.Click
 
-        InfoLevel = 3
+        InfoLevel = INFO_LEVEL_3
 
         Debug_Level_1.Checked = False
         Debug_Level_2.Checked = False
@@ -317,7 +317,7 @@ Partial Public Class GUI
             ' reported as a busy port, whatever the cause.
             BootloaderConnect()
 
-            AppendInfoTerminal("Communication Port Opened.", 1)
+            AppendInfoTerminal("Communication Port Opened.", INFO_LEVEL_1)
 
             ComboBox_PortList.Enabled = False
 
@@ -354,7 +354,7 @@ Partial Public Class GUI
 
         Catch e As Exception
 
-            AppendInfoTerminal("ERROR : The port you are trying to open, it might be used by another application.", 1)
+            AppendInfoTerminal("ERROR : The port you are trying to open, it might be used by another application.", INFO_LEVEL_1)
             ' Brings the buttons back to the disconnected state from InitializeGUI. This covers a
             ' connect that partly succeeded.
             CloseCommunicationPort()
@@ -368,7 +368,7 @@ Partial Public Class GUI
 
         BootloaderDisconnect()
 
-        AppendInfoTerminal("Communication Port Closed.", 1)
+        AppendInfoTerminal("Communication Port Closed.", INFO_LEVEL_1)
 
         ComboBox_PortList.Enabled = True
 
@@ -418,13 +418,13 @@ Partial Public Class GUI
 
         Try
 
-            AppendInfoTerminal("----------------------------------------------------------------" & vbNewLine, 1)
+            AppendInfoTerminal(INFO_NEW_COMMAND_DELIMITER, INFO_LEVEL_1)
 
             ' The check is an exact, case-sensitive string match. Any other value skips the
             ' password prompt. The password dialog is always shown before the information dialog.
             If active_bootloader.Password = "ENABLED" Then
 
-                AppendInfoTerminal("The Bootloader requires a password.", 1)
+                AppendInfoTerminal("The Bootloader requires a password.", INFO_LEVEL_1)
 
                 Bootloader_Password.ShowDialog()
 
@@ -489,13 +489,13 @@ Partial Public Class GUI
 
                     LoadFile(getFileName())
 
-                    AppendInfoTerminal("The .hex file has been changed, thus it has been reloaded.", 1)
+                    AppendInfoTerminal("The .hex file has been changed, thus it has been reloaded.", INFO_LEVEL_1)
 
                     ' The new timestamp is stored only after a successful reload. A later tick
                     ' with the same timestamp then does not reload again.
                     setFileDateAndTime(getFileCreationDateAndTime(getFileName()))
 
-                    AppendInfoTerminal("File creation Date and Time : " & getFileDateAndTime(), 2)
+                    AppendInfoTerminal("File creation Date and Time : " & getFileDateAndTime(), INFO_LEVEL_2)
 
                 End If
 
@@ -617,11 +617,11 @@ Partial Public Class GUI
 
         Try
 
-            AppendInfoTerminal("----------------------------------------------------------------" & vbNewLine, 1)
+            AppendInfoTerminal(INFO_NEW_COMMAND_DELIMITER, INFO_LEVEL_1)
 
             If active_bootloader.Password = "ENABLED" Then
 
-                AppendInfoTerminal("The Bootloader requires a password.", 1)
+                AppendInfoTerminal("The Bootloader requires a password.", INFO_LEVEL_1)
 
                 Bootloader_Password.ShowDialog()
 
@@ -687,13 +687,13 @@ Partial Public Class GUI
         MenuItem_DeviceFWCheck.Enabled = False
 
         ProgramMemoryFill("FF")
-        AppendInfoTerminal("Cleaning Program Memory.", 1)
+        AppendInfoTerminal("Cleaning Program Memory.", INFO_LEVEL_1)
         EEPROMMemoryFill("FF")
-        AppendInfoTerminal("Cleaning EEPROM Memory.", 1)
+        AppendInfoTerminal("Cleaning EEPROM Memory.", INFO_LEVEL_1)
         ConfigurationMemoryFill("FF")
-        AppendInfoTerminal("Cleaning Configuration Memory.", 1)
+        AppendInfoTerminal("Cleaning Configuration Memory.", INFO_LEVEL_1)
         IDMemoryFill("FF")
-        AppendInfoTerminal("Cleaning ID Memory.", 1)
+        AppendInfoTerminal("Cleaning ID Memory.", INFO_LEVEL_1)
 
     End Sub
 

@@ -114,7 +114,7 @@ Module Import_Configuration
     ''' device and host address texts are not part of this.
     ''' </summary>
     Public Sub UpdateParameters()
-        AppendInfoTerminal("Updating start-up configuration... ", 1)
+        AppendInfoTerminal("Updating start-up configuration... ", INFO_LEVEL_1)
 
         UpdateCheckMemoryAfterProgramming()
 

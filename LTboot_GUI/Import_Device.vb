@@ -142,7 +142,7 @@ Module Import_Device
             IDMemoryFill("FF")
 
             ' The log entry and status label come last, once the device is fully set up.
-            AppendInfoTerminal("New device: " + active_device.PN, 1)
+            AppendInfoTerminal("New device: " + active_device.PN, INFO_LEVEL_1)
             GUI.Label_Device.Text = active_device.PN
         End If
     End Sub

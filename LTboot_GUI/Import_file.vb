@@ -61,13 +61,13 @@ Module Import_file
             If GUI.OpenFileDialog1.FileName <> "" Then
                 GUI.TextBox_Selected_File.Text = GUI.OpenFileDialog1.FileName
                 GUI.Label_LoadedFile.Text = GUI.TextBox_Selected_File.Text
-                AppendInfoTerminal("Selected File: " & GUI.OpenFileDialog1.FileName, 1)
+                AppendInfoTerminal("Selected File: " & GUI.OpenFileDialog1.FileName, INFO_LEVEL_1)
                 setFileName(GUI.OpenFileDialog1.FileName)
                 setFileDateAndTime(getFileCreationDateAndTime(getFileName()))
-                AppendInfoTerminal("File creation Date and Time : " & getFileDateAndTime(), 2)
+                AppendInfoTerminal("File creation Date and Time : " & getFileDateAndTime(), INFO_LEVEL_2)
 
                 LoadFile(GUI.OpenFileDialog1.FileName)
-                AppendInfoTerminal("Selected File: Loaded", 1)
+                AppendInfoTerminal("Selected File: Loaded", INFO_LEVEL_1)
 
                 ' Writing and checking the device are enabled only after LoadFile has returned
                 ' without an exception.

@@ -1,6 +1,6 @@
 Module Info_Terminal
 
-    Public InfoLevel As UInt16 = 1
+    Public InfoLevel As UInt16 = INFO_LEVEL_1
     Public Const INFO_LEVEL_1 As UInt16 = 1
     Public Const INFO_LEVEL_2 As UInt16 = 2
     Public Const INFO_LEVEL_3 As UInt16 = 3
