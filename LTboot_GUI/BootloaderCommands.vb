@@ -72,7 +72,7 @@ Module BootloaderCommands
     Try
       AppendInfoTerminal(INFO_NEW_COMMAND_DELIMITER, INFO_LEVEL_1)
       ' The password dialog is modal, so it finishes before any command is sent to the device.
-      If Import_Bootloader_Info.active_bootloader.Password = "ENABLED" Then
+      If Import_Bootloader_Info.active_bootloader.Password = BOOT_ENABLED Then
         AppendInfoTerminal("The Bootloader requires a password.", INFO_LEVEL_1)
         Bootloader_Password.ShowDialog()
       End If
@@ -163,7 +163,7 @@ Module BootloaderCommands
     Try
       AppendInfoTerminal(INFO_NEW_COMMAND_DELIMITER, INFO_LEVEL_1)
       GUI.ProgressBar1.Value = 0
-      If Import_Bootloader_Info.active_bootloader.Password = "ENABLED" Then
+      If Import_Bootloader_Info.active_bootloader.Password = BOOT_ENABLED Then
         AppendInfoTerminal("The Bootloader requires a password.", INFO_LEVEL_1)
         Bootloader_Password.ShowDialog()
       End If
@@ -291,7 +291,7 @@ Module BootloaderCommands
       AppendInfoTerminal(INFO_NEW_COMMAND_DELIMITER, INFO_LEVEL_1)
 
       GUI.ProgressBar1.Value = 0
-      If Import_Bootloader_Info.active_bootloader.Password = "ENABLED" Then
+      If Import_Bootloader_Info.active_bootloader.Password = BOOT_ENABLED Then
         AppendInfoTerminal("The Bootloader requires a password.", INFO_LEVEL_1)
         Bootloader_Password.ShowDialog()
       End If
@@ -328,7 +328,7 @@ Module BootloaderCommands
 
       ' This check runs after the erases, so an erase selected above can empty the reset vector
       ' before it is tested. A failure here aborts before anything is written.
-      If Import_Bootloader_Info.active_bootloader.ReadbackEnable = "ENABLED" Then
+      If Import_Bootloader_Info.active_bootloader.ReadbackEnable = BOOT_ENABLED Then
         If GUI.CheckBox_Enable_Flash_Programming.Checked Then
           If Device_Information.IsResetVectorEmpty Then
             AppendInfoTerminal("Reset Vector Empty: PASSED ", INFO_LEVEL_1)
@@ -639,7 +639,7 @@ Module BootloaderCommands
       GUI.ProgressBar1.Value = 0
 
       If CheckDevice Then
-        If Import_Bootloader_Info.active_bootloader.Password = "ENABLED" Then
+        If Import_Bootloader_Info.active_bootloader.Password = BOOT_ENABLED Then
           AppendInfoTerminal("The Bootloader requires a password.", INFO_LEVEL_1)
           Bootloader_Password.ShowDialog()
         End If

@@ -36,7 +36,7 @@ Public Class Device_Information
         Try
             AppendInfoTerminal(INFO_NEW_COMMAND_DELIMITER, INFO_LEVEL_1)
 
-            If Import_Bootloader_Info.active_bootloader.Password = "ENABLED" Then
+            If Import_Bootloader_Info.active_bootloader.Password = BOOT_ENABLED Then
                 AppendInfoTerminal("The Bootloader requires a password.", INFO_LEVEL_1)
                 ' ShowDialog blocks, so the password is handled before any flash read below.
                 Bootloader_Password.ShowDialog()

@@ -62,7 +62,7 @@ Public Class EraseSelectionWindow
 
             ' The password dialog is modal and its result is not checked, so the device check
             ' follows whether a password was sent or the dialog was cancelled.
-            If Import_Bootloader_Info.active_bootloader.Password = "ENABLED" Then
+            If Import_Bootloader_Info.active_bootloader.Password = BOOT_ENABLED Then
                 AppendInfoTerminal("The Bootloader requires a password.", INFO_LEVEL_1)
                 Bootloader_Password.ShowDialog()
             End If

@@ -422,7 +422,7 @@ Partial Public Class GUI
 
             ' The check is an exact, case-sensitive string match. Any other value skips the
             ' password prompt. The password dialog is always shown before the information dialog.
-            If active_bootloader.Password = "ENABLED" Then
+            If active_bootloader.Password = BOOT_ENABLED Then
 
                 AppendInfoTerminal("The Bootloader requires a password.", INFO_LEVEL_1)
 
@@ -619,7 +619,7 @@ Partial Public Class GUI
 
             AppendInfoTerminal(INFO_NEW_COMMAND_DELIMITER, INFO_LEVEL_1)
 
-            If active_bootloader.Password = "ENABLED" Then
+            If active_bootloader.Password = BOOT_ENABLED Then
 
                 AppendInfoTerminal("The Bootloader requires a password.", INFO_LEVEL_1)
 

@@ -294,7 +294,7 @@ namespace config.CyvoLia
     [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.NoOptimization)]
     public ushort ReadParameters()
     {
-        ushort functionReturnValue = 0;
+        ushort functionReturnValue = ERROR_NONE;
         string temp;
         Parameter P;
 
