@@ -122,7 +122,7 @@ namespace dmath
                 if ((_Value.Length > 0)) {
                     // Length is always even after the constructor or setter, so this is the exact
                     // byte count; each pair becomes one character.
-                    ushort loopTo = (ushort)System.Math.Round(((double)_Value.Length / 2d));
+                    ushort loopTo = (ushort)(_Value.Length / 2);
                     for (i = 1; (i <= loopTo); i++) {
                         Temp_Data += Microsoft.VisualBasic.Strings.Chr((int)Conversions.HexToUInt64(Microsoft.VisualBasic.Strings.Right(Microsoft.VisualBasic.Strings.Left(_Value, i * 2), 2)));
                     }

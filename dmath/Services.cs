@@ -100,7 +100,7 @@ namespace dmath {
                 uint loopTo = checked((uint)Data.Length);
                 for (uint i = 0; (i 
                             < loopTo); i++) {
-                    SplittedData.Add(Microsoft.VisualBasic.CompilerServices.Conversions.ToString(Data.ElementAt((int)i)));
+                    SplittedData.Add(Data[(int)i].ToString());
                 }
             }
             return SplittedData;
