@@ -3,8 +3,7 @@ Partial Public Class GUI
 
     ''' <summary>
     ''' Each control is declared WithEvents so that handlers with a Handles clause bind to it by
-    ''' field name. Renaming a field means renaming it in every Handles clause, odd spellings
-    ''' included.
+    ''' field name. Renaming a field means renaming it in every Handles clause.
     ''' </summary>
     Friend WithEvents ClearMessageListToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ActionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
