@@ -1,5 +1,4 @@
 using Microsoft.VisualBasic;
-using Microsoft.VisualBasic.CompilerServices;
 using System;
 using System.Collections.Generic;
 using System.IO;
@@ -319,7 +318,7 @@ namespace config.CyvoLia
             {
                 // Only the first character is compared, so a comment separator longer than one
                 // character never marks a comment.
-                if (Conversions.ToString(temp[0]) == separator_comment)
+                if (temp[0].ToString() == separator_comment)
                 {
                     // Consecutive comment lines are joined with no separator between them and
                     // attached to the next parameter or group. Comment lines after the last entry

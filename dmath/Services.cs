@@ -1,7 +1,6 @@
 using Microsoft.VisualBasic;
 using System;
 using System.Collections.Generic;
-using System.Linq;
 namespace dmath {
     [Microsoft.VisualBasic.CompilerServices.StandardModuleAttribute()]
     public sealed class Services {
