@@ -293,7 +293,6 @@ namespace config.CyvoLia
     [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.NoOptimization)]
     public ushort ReadParameters()
     {
-        ushort functionReturnValue = ERROR_NONE;
         string temp;
         Parameter P;
 
@@ -340,7 +339,7 @@ namespace config.CyvoLia
         FileSystem.FileClose(file_number);
 
         // Always returns ERROR_NONE. A failure while opening or reading throws instead.
-        return functionReturnValue;
+        return ERROR_NONE;
 
     }
 
@@ -363,7 +362,6 @@ namespace config.CyvoLia
     /// <returns></returns>
     public Parameter GetParameter(string parameter)
     {
-        Parameter functionReturnValue = default(Parameter);
         uint _i;
         Parameter temp;
 
@@ -384,15 +382,12 @@ namespace config.CyvoLia
                 // reachable through the group overloads.
                 if (configuration_list[(int)_i].Name == parameter)
                 {
-                    temp = GetParameter(_i);
-                    functionReturnValue = temp;
-                    return functionReturnValue;
+                    return GetParameter(_i);
                 }
             }
         }
 
-        functionReturnValue = temp;
-        return functionReturnValue;
+        return temp;
     }
 
 
@@ -501,7 +496,6 @@ namespace config.CyvoLia
     /// <returns></returns>
     public Parameter GetParameter(string parameter, string group_name, uint index)
     {
-        Parameter functionReturnValue = default(Parameter);
         uint _i;
         uint cnt = 0;
 
@@ -541,14 +535,11 @@ namespace config.CyvoLia
             {
                 if (configuration_list[(int)_i].Name == parameter)
                 {
-                    temp = configuration_list[(int)_i];
-                    functionReturnValue = temp;
-                    return functionReturnValue;
+                    return configuration_list[(int)_i];
                 }
             }
         }
-        functionReturnValue = temp;
-        return functionReturnValue;
+        return temp;
     }
 
     /// <summary>
